@@ -1,0 +1,94 @@
+Imports System.IO
+
+Public Class HoneywellPrinter
+
+    Dim py As Integer = 0
+    Dim PageWidth As Integer
+    Dim TipoPuerto As String
+
+    Public Sub New(ByVal PageWidth As Integer, ByVal TipoPuerto As String)
+        Me.PageWidth = PageWidth
+        Me.TipoPuerto = TipoPuerto
+    End Sub
+
+    Public Sub TestPage()
+        Try
+
+        Catch ex As Exception
+            Throw ex
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Writes the ticket to a temporary text file and hands it to an external printing tool chosen
+    ''' by port type. It always formats at 32 columns.
+    ''' </summary>
+    Public Sub print(ByVal inspeccion As TSLS_SALES_ORDERS, ByVal copias As Integer)
+        Try
+            Directory.CreateDirectory(_Definitions.PathTemp & "\")
+            ' The file name is the current tick count, so each call writes a new file.
+            Dim pathtotaip As String = _Definitions.PathTemp & "\" & Now.Ticks.ToString
+            Dim IrDAPath As String
+            ' Any port type other than IrDA uses the Bluetooth tool.
+            If Me.TipoPuerto = Printing.TipoPuerto.IrDA Then
+                IrDAPath = "\Program Files\Power Tools\IrDAPrintCE.exe"
+            Else
+                IrDAPath = "\Program Files\Power Tools\BTPrint.exe"
+            End If
+            Using sw As New StreamWriter(pathtotaip)
+                Dim buffer As String = Me.GetStringBuffer(inspeccion, 32)
+                ' Blank lines are fed between copies. A copies value of 1 or less prints a single
+                ' copy, because the loop then adds nothing.
+                Dim lineas As String = "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & ""
+                Dim str As String = buffer
+                Dim i As Integer
+                For i = 1 To copias - 1
+                    str = str & lineas & buffer
+                Next
+                sw.WriteLine(str)
+                ' The file is flushed before the tool starts, so the whole ticket is on disk when
+                ' the tool reads it.
+                sw.Flush()
+                Process.Start(IrDAPath, pathtotaip)
+            End Using
+        Catch ex As Exception
+            ' Failures whose message mentions Win32Exception are shown to the user instead of
+            ' rethrown.
+            If ex.Message.IndexOf("Win32Exception") >= 0 Then
+                MessageBox.Show("No se pudo establecer comunicacion con la impresora", "Impresion", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Else
+                Throw ex
+            End If
+        End Try
+    End Sub
+
+
+    Public Shared Function GetTestPageBuffer(ByVal width As Short) As String
+        Try
+            Dim StringBuffer As String = String.Empty
+
+            StringBuffer = StringBuffer & Printing.FormatString("MICROSOFT WINDOWS MOBILE", width, Printing.Align.Center, True) & vbCrLf
+            StringBuffer = StringBuffer & vbCrLf
+            StringBuffer = StringBuffer & Printing.FormatString("Test page", width, Printing.Align.Center, True) & vbCrLf
+            StringBuffer = StringBuffer & Printing.GetLine("-"c, width)
+            StringBuffer = StringBuffer & "Date: " & Now & vbCrLf
+            StringBuffer = StringBuffer & Printing.GetLine("-"c, width) & vbCrLf
+
+            Return (StringBuffer)
+
+        Catch ex As Exception
+            Throw New Exception(ex.Message)
+        End Try
+    End Function
+
+    Public Function GetStringBuffer(ByVal o As TSLS_SALES_ORDERS, ByVal width As Short) As String
+        Try
+
+
+        Catch ex As Exception
+            Throw New Exception(ex.Message)
+        End Try
+    End Function
+
+
+End Class
