@@ -15,7 +15,7 @@ Public Class FindCustomersFrm
         AddCustomDataTableStyle()
         ' Binding an empty array keeps DataSource a ListItemDto() from the start, which
         ' DataGridGetCurrentRow casts to.
-        DataGrid1.DataSource = New List(Of ListItemDto).ToArray
+        DataGrid1.DataSource = (New List(Of ListItemDto)).ToArray
         LblRecordsCount.Text = String.Empty
 
         TxtCriteria.Focus()

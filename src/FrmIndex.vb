@@ -40,7 +40,7 @@ Public Class FrmIndex
             Me.Close()
             Application.Exit()
         Catch ex As Exception
-            Excepciones.Show("FrmIndex.BtnSalir_Click: " & ex.Message, , MessageBoxIcon.Error)
+            Excepciones.Show("FrmIndex.BtnSalir_Click: " & ex.Message, 0, MessageBoxIcon.Error)
         Finally
         End Try
 
@@ -155,7 +155,7 @@ Public Class FrmIndex
                 Application.Exit()
             End If
         Catch ex As Exception
-            Excepciones.Show("FrmIndex.MIExit_Click: " & ex.Message, , MessageBoxIcon.Error)
+            Excepciones.Show("FrmIndex.MIExit_Click: " & ex.Message, 0, MessageBoxIcon.Error)
         End Try
 
     End Sub
