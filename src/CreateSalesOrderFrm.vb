@@ -81,8 +81,8 @@ Public Class CreateSalesOrderFrm
     End Sub
 
     Private Sub DataGridSelectCurrentRow()
-        ' CurrentRowIndex is -1 on an empty grid, so selection is skipped.
-        If Me.DataGridItems.CurrentRowIndex >= 0 Then
+        ' Selection is skipped when the current row is not one of the lines, as on an empty grid.
+        If Me.DataGridItems.CurrentRowIndex >= 0 And Me.DataGridItems.CurrentRowIndex < Document.TDCT_DOCUMENTS.TDCT_DOCUMENT_LINES.Count Then
             Me.DataGridItems.Select(Me.DataGridItems.CurrentCell.RowNumber)
         End If
         Me.DataGridItems.Focus()

@@ -51,7 +51,7 @@ Public Class StockCountingLineFrm
         TxtCriteria.Text = String.Empty
         TxtDescription.Text = String.Empty
         ' The storage bin is kept between items unless STC_STORAGEBIN_CONTROL_ARI is "Y". The
-        ' search controls below depend on the bin text, so they are set after this step.
+        ' search controls below need the bin text when the counting controls bins, so they are set after this step.
         If StockCounting.STC_STORAGEBIN_CONTROL_ARI = "Y" Then
             TxtStorageBin.Text = String.Empty
         End If
@@ -62,9 +62,9 @@ Public Class StockCountingLineFrm
         LblCount.Text = String.Empty
         Line = Nothing
 
-        LblCriteria.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text)
-        TxtCriteria.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text)
-        BtnFindAndSelectItem.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text)
+        LblCriteria.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text) Or StockCounting.STC_STORAGEBIN_CONTROL <> "Y"
+        TxtCriteria.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text) Or StockCounting.STC_STORAGEBIN_CONTROL <> "Y"
+        BtnFindAndSelectItem.Visible = Not String.IsNullOrEmpty(TxtStorageBin.Text) Or StockCounting.STC_STORAGEBIN_CONTROL <> "Y"
 
         ' Line was just set to Nothing, so Clear always hides the item tabs.
         TabControlItem.Visible = Not (Line Is Nothing)
