@@ -145,7 +145,9 @@ Public Class CreateSalesOrderFrm
                 MessageBox.Show("Pedido No. ( " + Document.TDCT_DOCUMENTS.DOC_NUMBER + " ) registrado correctamente", "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
                 ' Initialize swaps in a new Document, so the saved lines and customer are dropped
                 ' only after the server has returned a number. If CreateSalesOrder throws, the
-                ' catch below keeps the order so it can be sent again.
+                ' catch below keeps the order so it can be sent again. The order is printed once,
+                ' on the default printer, before it is dropped.
+                Print(SQLClient.GetDefaultPrinter())
                 Initialize()
 
             End If

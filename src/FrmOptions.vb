@@ -153,6 +153,14 @@ Public Class FrmOptions
             Cursor.Current = Cursors.WaitCursor
 
             ListView1.Items.Clear()
+            For Each printer As PmImpresoraBE In ServiceLocal.GetPrinters()
+                Dim item As New MyListViewItem
+                item.Text = printer.nombre
+                item.ValueItem = printer
+                ' ImageList1 holds the printer picture first and the default printer's second.
+                item.ImageIndex = If(printer.predeterminada = "S", 1, 0)
+                ListView1.Items.Add(item)
+            Next
 
         Catch ex As Exception
             Debug.WriteLine(ex.Message)
@@ -209,7 +217,8 @@ Public Class FrmOptions
 
                 'Si la impresora no es predeterminada
                 If myObjData.predeterminada = "N" Then
-
+                    ServiceLocal.SetDefaultPrinter(myObjData)
+                    ConsultarImpresoras()
                 End If
 
             End If
@@ -231,7 +240,8 @@ Public Class FrmOptions
                 ' delete.
                 If MessageBox.Show("Esta seguro de eliminar la impresora!", "Alerta",
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-
+                    ServiceLocal.DeletePrinter(myObjData)
+                    ConsultarImpresoras()
                 End If
             End If
 
@@ -251,7 +261,9 @@ Public Class FrmOptions
 
                 Dim frmPrinter As New frmImpresora(frmImpresora.ActionForm.Editar, myObjData)
 
-                frmPrinter.ShowDialog()
+                If frmPrinter.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    ConsultarImpresoras()
+                End If
 
                 GC.Collect()
 

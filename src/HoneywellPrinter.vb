@@ -13,7 +13,7 @@ Public Class HoneywellPrinter
 
     Public Sub TestPage()
         Try
-
+            Send(GetTestPageBuffer(Me.PageWidth))
         Catch ex As Exception
             Throw ex
         End Try
@@ -25,32 +25,16 @@ Public Class HoneywellPrinter
     ''' </summary>
     Public Sub print(ByVal inspeccion As TSLS_SALES_ORDERS, ByVal copias As Integer)
         Try
-            Directory.CreateDirectory(_Definitions.PathTemp & "\")
-            ' The file name is the current tick count, so each call writes a new file.
-            Dim pathtotaip As String = _Definitions.PathTemp & "\" & Now.Ticks.ToString
-            Dim IrDAPath As String
-            ' Any port type other than IrDA uses the Bluetooth tool.
-            If Me.TipoPuerto = Printing.TipoPuerto.IrDA Then
-                IrDAPath = "\Program Files\Power Tools\IrDAPrintCE.exe"
-            Else
-                IrDAPath = "\Program Files\Power Tools\BTPrint.exe"
-            End If
-            Using sw As New StreamWriter(pathtotaip)
-                Dim buffer As String = Me.GetStringBuffer(inspeccion, 32)
-                ' Blank lines are fed between copies. A copies value of 1 or less prints a single
-                ' copy, because the loop then adds nothing.
-                Dim lineas As String = "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & ""
-                Dim str As String = buffer
-                Dim i As Integer
-                For i = 1 To copias - 1
-                    str = str & lineas & buffer
-                Next
-                sw.WriteLine(str)
-                ' The file is flushed before the tool starts, so the whole ticket is on disk when
-                ' the tool reads it.
-                sw.Flush()
-                Process.Start(IrDAPath, pathtotaip)
-            End Using
+            Dim buffer As String = Me.GetStringBuffer(inspeccion, 32)
+            ' Blank lines are fed between copies. A copies value of 1 or less prints a single
+            ' copy, because the loop then adds nothing.
+            Dim lineas As String = "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & ""
+            Dim str As String = buffer
+            Dim i As Integer
+            For i = 1 To copias - 1
+                str = str & lineas & buffer
+            Next
+            Send(str)
         Catch ex As Exception
             ' Failures whose message mentions Win32Exception are shown to the user instead of
             ' rethrown.
@@ -62,6 +46,29 @@ Public Class HoneywellPrinter
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' Writes the text to a temporary file and hands it to the printing tool of the port type.
+    ''' </summary>
+    Private Sub Send(ByVal str As String)
+        Directory.CreateDirectory(_Definitions.PathTemp & "\")
+        ' The file name is the current tick count, so each call writes a new file.
+        Dim pathtotaip As String = _Definitions.PathTemp & "\" & Now.Ticks.ToString
+        Dim IrDAPath As String
+        ' Any port type other than IrDA uses the Bluetooth tool.
+        If Me.TipoPuerto = Printing.TipoPuerto.IrDA Then
+            IrDAPath = "\Program Files\Power Tools\IrDAPrintCE.exe"
+        Else
+            IrDAPath = "\Program Files\Power Tools\BTPrint.exe"
+        End If
+        Using sw As New StreamWriter(pathtotaip)
+            sw.WriteLine(str)
+            ' The file is flushed before the tool starts, so the whole ticket is on disk when
+            ' the tool reads it.
+            sw.Flush()
+            Process.Start(IrDAPath, pathtotaip)
+        End Using
+    End Sub
 
     Public Shared Function GetTestPageBuffer(ByVal width As Short) As String
         Try
@@ -83,7 +90,8 @@ Public Class HoneywellPrinter
 
     Public Function GetStringBuffer(ByVal o As TSLS_SALES_ORDERS, ByVal width As Short) As String
         Try
-
+            Dim lines As ArrayList = New CFPrinterASCII(width, Nothing).GetStringBuffer(o, width)
+            Return String.Join(vbCrLf, lines.ToArray())
 
         Catch ex As Exception
             Throw New Exception(ex.Message)

@@ -1,0 +1,144 @@
+Public Class PrinterTests
+
+    Private Shared Function Options() As FrmOptions
+        IO.File.Delete(fileSdf)
+        Dim form As New FrmOptions()
+        form.Show()
+        form.Initialize()
+        form.TabControl1.SelectedTab = form.TabPagePrinters
+        Return form
+    End Function
+
+    Private Shared Sub Fill(ByVal dialog As frmImpresora, ByVal name As String, ByVal driver As String, ByVal port As String, ByVal width As String, ByVal isDefault As Boolean)
+        dialog.TxtNombre.Text = name
+        dialog.CmbDriver.SelectedItem = driver
+        dialog.TxtPuerto.Text = port
+        dialog.TxtPageWidth.Text = width
+        dialog.ChkPredeterminada.Checked = isDefault
+        dialog.MIGuardar.PerformClick()
+    End Sub
+
+    Private Shared Function Listed(ByVal form As FrmOptions) As String()
+        Return form.ListView1.Items.Cast(Of MyListViewItem)().Select(Function(i) i.Text & ":" & i.ImageIndex & ":" & CType(i.ValueItem, PmImpresoraBE).PageWidth).ToArray()
+    End Function
+
+    Private Shared Sub Pick(ByVal form As FrmOptions, ByVal name As String, ByVal action As MenuItem)
+        For Each row As ListViewItem In form.ListView1.Items
+            row.Selected = (row.Text = name)
+        Next
+        action.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub PrintersAreAddedListedMadeDefaultEditedAndDeleted()
+        Run(Sub()
+                Dim form As FrmOptions = Options()
+                OnDialog(Of frmImpresora)(
+                    Sub(dialog)
+                        Fill(dialog, "", "CFPrinterASCII", "", "32", False)
+                        Fill(dialog, "Caja", "CFPrinterASCII", "/dev/null", "", True)
+                        Fill(dialog, "Caja", "CFPrinterASCII", "/dev/null", "32", True)
+                    End Sub)
+                Click(form.BtnAgregar)
+                OnDialog(Of frmImpresora)(Sub(dialog) Fill(dialog, "Bodega", "Honeywell", "", "48", False))
+                Click(form.BtnAgregar)
+                Assert.Equal({"Ingrese el nombre de la impresora", "Ingrese el ancho de pagina"}, Messages)
+                Assert.Equal({"Bodega:0:48", "Caja:1:32"}, Listed(form))
+
+                Pick(form, "Bodega", form.MIPredeterminada)
+                Assert.Equal({"Bodega:1:48", "Caja:0:32"}, Listed(form))
+
+                OnDialog(Of frmImpresora)(
+                    Sub(dialog)
+                        Assert.True(dialog.TxtNombre.ReadOnly)
+                        Assert.Equal("/dev/null", dialog.TxtPuerto.Text)
+                        dialog.TxtPageWidth.Text = "40"
+                        dialog.MIGuardar.PerformClick()
+                    End Sub)
+                Pick(form, "Caja", form.MIPropiedades)
+                Assert.Equal({"Bodega:1:48", "Caja:0:40"}, Listed(form))
+
+                Pick(form, "Bodega", form.MIEliminar)
+                Assert.Equal({"Caja:0:40"}, Listed(form))
+                Assert.Null(New SQLClient().GetDefaultPrinter())
+                form.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestPageAndSavedOrderReachThePrintersPort()
+        Run(Sub()
+                Dim port As String = IO.Path.GetTempFileName()
+                Dim form As FrmOptions = Options()
+                OnDialog(Of frmImpresora)(Sub(dialog) Fill(dialog, "Caja", "CFPrinterASCII", port, "32", True))
+                Click(form.BtnAgregar)
+                Pick(form, "Caja", form.MIPaginaPrueba)
+                Assert.Contains("Test page", IO.File.ReadAllText(port))
+                form.Close()
+
+                IO.File.WriteAllText(port, "")
+                Dim order As New CreateSalesOrderFrm()
+                order.Show()
+                order.Initialize()
+                KeyUp(order, Keys.F6)
+                OnDialog(Of FindItemsFrm)(
+                    Sub(find)
+                        OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, "3"))
+                        find.TxtCriteria.Text = "MARTILLO"
+                        KeyUp(find, Keys.Enter)
+                        find.MitSelect.PerformClick()
+                    End Sub)
+                order.MIAdd.PerformClick()
+                order.MitSave.PerformClick()
+                order.Close()
+
+                Dim number As String = CStr(Server.Orders.Last()("TDCT_DOCUMENTS")("DOC_NUMBER"))
+                Dim ticket As String() = IO.File.ReadAllLines(port)
+                Assert.Equal(1, ticket.Count(Function(l) l = "Pedido No. " & number))
+                Assert.Contains("Cliente: CONSUMIDOR FINAL", ticket)
+                Assert.Contains("REF-2001 MARTILLO", ticket)
+                Assert.Contains("TOTAL: $ " & (105D).ToString("##,##.##"), ticket)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The IrDA and Bluetooth tools are the device's: the print stops at their start, after the
+    ''' text has been written to the file handed to them.
+    ''' </summary>
+    <Fact>
+    Public Sub HoneywellTextIsWrittenForThePortTypesTool()
+        Dim printer As New PmImpresoraBE("Ruta", "Honeywell", Printing.TipoPuerto.Bluetooth, DBNull.Value, 32, "N")
+        Dim order As New TSLS_SALES_ORDERS()
+        order.TDCT_DOCUMENTS.DOC_NUMBER = "PR000042"
+        Dim written As New List(Of String)
+        For Each job As Action In {Sub() Call New Printing().TestPage(printer), Sub() Call New Printing().PrintSalesOrder(printer, order, 2)}
+            IO.Directory.CreateDirectory(PathTemp)
+            Dim before As String() = IO.Directory.GetFiles(PathTemp)
+            Assert.ThrowsAny(Of Exception)(job)
+            written.Add(IO.File.ReadAllText(IO.Directory.GetFiles(PathTemp).Except(before).Single()))
+        Next
+        Assert.Contains("Test page", written(0))
+        Assert.Equal(2, written(1).Split({"Pedido No. PR000042"}, StringSplitOptions.None).Length - 1)
+    End Sub
+
+    <Fact>
+    Public Sub TicketColumnsKeepTheirWidths()
+        Dim order As New TSLS_SALES_ORDERS()
+        order.TDCT_DOCUMENTS.DOC_NUMBER = "PC000001"
+        Dim line As New TDCT_DOCUMENT_LINES()
+        line.DCL_ITEM_REFERENCE2 = "REF-1001"
+        line.DCL_ITEM_NAME = "TORNILLO 1/4"
+        line.DCL_QTY = 12
+        line.DCL_UNIT_PRICE = 1234567.5D
+        order.TDCT_DOCUMENTS.TDCT_DOCUMENT_LINES.Add(line)
+
+        Dim ticket As ArrayList = New CFPrinterASCII(32, Nothing).GetStringBuffer(order, 32)
+        Assert.Equal("Codigo          Precio          ", ticket(7))
+        Assert.Equal(New String("-"c, 32), ticket(8))
+        Dim columns As String = CStr(ticket(10))
+        Assert.Equal(30, columns.Length)
+        Assert.Equal("     " & line.DCL_UNIT_PRICE.ToString("C").Substring(0, 9) & " " & "X12  " & (12 * 1234567.5D).ToString("C").Substring(0, 10), columns)
+        Assert.Equal("       TIENDA DE EJEMPLO        ", ticket(0))
+        Assert.Equal("  " & New String("_"c, 28) & "  ", ticket(ticket.Count - 3))
+    End Sub
+End Class
