@@ -15,6 +15,7 @@ Public Module Harness
     Public Answer As DialogResult
     Private Dialogs As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private Answered As New List(Of Form)
+    Private Seen As New HashSet(Of Form)
     Private DialogFailure As Exception
     Private Host As Control
 
@@ -108,6 +109,8 @@ Public Module Harness
                 ready.Set()
                 Application.Run()
             End Sub)
+        ' Mono's forms cannot dispose themselves from the finalizer once the display is gone.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Seen.ToList().ForEach(AddressOf GC.SuppressFinalize)
         thread.SetApartmentState(ApartmentState.STA)
         thread.IsBackground = True
         thread.Start()
@@ -130,6 +133,7 @@ Public Module Harness
     ''' </summary>
     Private Sub Play(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Seen.Add(f)
             If Not f.Visible Or Answered.Contains(f) Then
                 Continue For
             End If
