@@ -27,13 +27,16 @@ Partial Public Class FrmMenuPrincipal
     End Sub
 
     ''' <summary>
-    ''' Must run after Load, because Load creates both buttons and until then they are Nothing.
-    ''' Inventory needs the default or admin group, and Options also allows guests. Or evaluates
-    ''' every UserInGroup call.
+    ''' Must run after Load, because Load creates the buttons and until then they are Nothing.
+    ''' Inventory and Funciones need the default or admin group, and Options, Actualizar and Ayuda
+    ''' also allow guests. Or evaluates every UserInGroup call.
     ''' </summary>
     Public Sub ApplyRole()
         Me.BtnInventory.Enabled = Ctx.UserInGroup(DefaultGroup) Or Ctx.UserInGroup(AdminGroup)
         Me.BtnOptions.Enabled = Ctx.UserInGroup(GuestGroup) Or Ctx.UserInGroup(DefaultGroup) Or Ctx.UserInGroup(AdminGroup)
+        Me.BtnTasks.Enabled = Ctx.UserInGroup(DefaultGroup) Or Ctx.UserInGroup(AdminGroup)
+        Me.BtnUpdates.Enabled = Ctx.UserInGroup(GuestGroup) Or Ctx.UserInGroup(DefaultGroup) Or Ctx.UserInGroup(AdminGroup)
+        Me.BtnHelp.Enabled = Ctx.UserInGroup(GuestGroup) Or Ctx.UserInGroup(DefaultGroup) Or Ctx.UserInGroup(AdminGroup)
     End Sub
 
     Private Sub FrmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -83,8 +86,32 @@ Partial Public Class FrmMenuPrincipal
         BtnOptions.Tag = count + 1
         Me.Controls.Add(Me.BtnOptions)
         Me.BtnOptions.Parent = Me
-        ' With two buttons and three columns, count ends at 2. Up and Down never find a target, so
-        ' only Left and Right move focus.
+        count += 1
+
+        aPoint = New Point((count Mod columns) * (anchoBoton + margenBotones / 2) + margenBotones / 2 + margen, _
+                               Math.Floor(count / columns) * (altoBoton + margenVerticalBoton) + (margenVerticalBoton / 2) + Me.Top)
+        BtnTasks = New BradeDex.ImageButton(aSize, aPoint, "Funciones", True, aFont, "BradeDex.ProgramGroup_Enabled.jpg", "BradeDex.ProgramGroup_Disabled.jpg")
+        BtnTasks.Tag = count + 1
+        Me.Controls.Add(Me.BtnTasks)
+        Me.BtnTasks.Parent = Me
+        count += 1
+
+        aPoint = New Point((count Mod columns) * (anchoBoton + margenBotones / 2) + margenBotones / 2 + margen, _
+                               Math.Floor(count / columns) * (altoBoton + margenVerticalBoton) + (margenVerticalBoton / 2) + Me.Top)
+        BtnUpdates = New BradeDex.ImageButton(aSize, aPoint, "Actualizar", True, aFont, "BradeDex.ProgramGroup_Enabled.jpg", "BradeDex.ProgramGroup_Disabled.jpg")
+        BtnUpdates.Tag = count + 1
+        Me.Controls.Add(Me.BtnUpdates)
+        Me.BtnUpdates.Parent = Me
+        count += 1
+
+        aPoint = New Point((count Mod columns) * (anchoBoton + margenBotones / 2) + margenBotones / 2 + margen, _
+                               Math.Floor(count / columns) * (altoBoton + margenVerticalBoton) + (margenVerticalBoton / 2) + Me.Top)
+        BtnHelp = New BradeDex.ImageButton(aSize, aPoint, "Ayuda", True, aFont, "BradeDex.ProgramGroup_Enabled.jpg", "BradeDex.ProgramGroup_Disabled.jpg")
+        BtnHelp.Tag = count + 1
+        Me.Controls.Add(Me.BtnHelp)
+        Me.BtnHelp.Parent = Me
+        ' With five buttons and three columns, count ends at 5: Down from the first row reaches
+        ' the second only below Inventario and Opciones.
         count += 1
 
     End Sub
@@ -139,6 +166,33 @@ Partial Public Class FrmMenuPrincipal
     Private Sub BtnInventory_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnInventory.GotFocus, _
                                                                                                                  BtnInventory.LostFocus
         BtnInventory.Invalidate()
+    End Sub
+#End Region
+
+#Region "BtnTasks Section"
+    Private Sub BtnTasks_Action()
+        If _frmMenuFunciones Is Nothing Then _frmMenuFunciones = New FrmMenuFunciones
+
+        _frmMenuFunciones.Show()
+        _frmMenuFunciones.Refresh()
+
+
+        _frmMenuFunciones.Initialize()
+
+    End Sub
+    Private Sub BtnTasks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTasks.Click
+        BtnTasks_Action()
+    End Sub
+    Private Sub BtnTasks_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnTasks.KeyUp
+        If e.KeyCode = Windows.Forms.Keys.Enter Then
+            BtnTasks_Action()
+        Else
+            'Do Nothing
+        End If
+    End Sub
+    Private Sub BtnTasks_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnTasks.GotFocus, _
+                                                                                                                 BtnTasks.LostFocus
+        BtnTasks.Invalidate()
     End Sub
 #End Region
 

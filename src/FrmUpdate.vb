@@ -43,8 +43,38 @@ Public Class FrmUpdate
         InstalarActualizacion()
     End Sub
 
+    ''' <summary>
+    ''' Runs once per Initialize: reads the update server's FileInfo.txt and offers a pending
+    ''' version.
+    ''' </summary>
+    Private Sub TimerUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerUpdate.Tick
+        TimerUpdate.Enabled = False
+        Try
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+            LblInfo.Text = "No hay actualizaciones disponibles"
+            BtnInstalar.Visible = False
+            _Definitions.actualizacion = _Update.GetInfoUpdate()
+            If actualizacion IsNot Nothing AndAlso actualizacion.estado = _Update.TipoUpdate.Pendiente Then
+                LblInfo.Text = String.Format("{0}{1}Version {2}", actualizacion.nombre, vbCrLf, actualizacion.atributos)
+                BtnInstalar.Visible = True
+            End If
+        Catch ex As Exception
+            Excepciones.Show(ex.Message, 0, MessageBoxIcon.Error)
+        Finally
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Downloads the pending package into its path; starting the installer is the device's part.
+    ''' </summary>
     Private Sub InstalarActualizacion()
         Try
+            MIAtras.Enabled = False
+            PanelProgress.Visible = True
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
+            _Update.updateFile(actualizacion, ProgressBarParcial, LblEstado)
+            LblInfo.Text = String.Format("Descargado en {0}{1}", actualizacion.path, actualizacion.nombre)
         Catch ex As Exception
             Excepciones.Show(ex.Message, 0, MessageBoxIcon.Error)
         Finally

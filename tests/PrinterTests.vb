@@ -115,7 +115,9 @@ Public Class PrinterTests
             IO.Directory.CreateDirectory(PathTemp)
             Dim before As String() = IO.Directory.GetFiles(PathTemp)
             Assert.ThrowsAny(Of Exception)(job)
-            written.Add(IO.File.ReadAllText(IO.Directory.GetFiles(PathTemp).Except(before).Single()))
+            Dim file As String = IO.Directory.GetFiles(PathTemp).Except(before).Single()
+            written.Add(IO.File.ReadAllText(file))
+            IO.File.Delete(file)
         Next
         Assert.Contains("Test page", written(0))
         Assert.Equal(2, written(1).Split({"Pedido No. PR000042"}, StringSplitOptions.None).Length - 1)

@@ -1,0 +1,91 @@
+Public Class MenuTests
+
+    Private Shared Sub SignIn(ByVal user As String, ByVal password As String)
+        _frmIndex.Show()
+        _frmIndex.TxtUserName.Text = user
+        Enter(_frmIndex.TxtPassword, password)
+    End Sub
+
+    <Fact>
+    Public Sub FuncionesNeedsAServerUserAndLeadsToSalesOrders()
+        Run(Sub()
+                SignIn("0000", "0000")
+                Assert.False(_MainMenuFrm.BtnTasks.Enabled)
+                Assert.True(_MainMenuFrm.BtnUpdates.Enabled And _MainMenuFrm.BtnHelp.Enabled)
+
+                SignIn("ana", "ana123")
+                Assert.True(_MainMenuFrm.BtnTasks.Enabled)
+                Click(_MainMenuFrm.BtnTasks)
+                Click(_frmMenuFunciones.BtnSalesOrders)
+                Assert.True(_CreateSalesOrderFrm.Visible)
+                Assert.Equal(2, _CreateSalesOrderFrm.CmbDocumentType.Items.Count)
+                _CreateSalesOrderFrm.Hide()
+                _frmMenuFunciones.MIAtras.PerformClick()
+
+                Click(_MainMenuFrm.BtnHelp)
+                Assert.Equal("BradeDex" & vbCrLf & "Version " & cabVersion, _frmHelp.LblInfo.Text)
+                _frmHelp.MIAtras.PerformClick()
+                Assert.True(_MainMenuFrm.Visible)
+                Assert.False(_frmHelp.Visible)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Opens Actualizar as the user does and waits for its check, which reaches the update server
+    ''' through the stand-in as proxy.
+    ''' </summary>
+    Private Shared Function CheckUpdates() As FrmUpdate
+        Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
+        Dim form As New FrmUpdate()
+        form.Show()
+        form.Initialize()
+        While form.TimerUpdate.Enabled
+            Application.DoEvents()
+        End While
+        WebRequest.DefaultWebProxy = proxy
+        Return form
+    End Function
+
+    <Fact>
+    Public Sub PendingVersionIsOfferedAndDownloaded()
+        Run(Sub()
+                Dim form As FrmUpdate = CheckUpdates()
+                Assert.True(form.BtnInstalar.Visible)
+                Assert.Equal("BradeDex.CAB" & vbCrLf & "Version 1.0.1.0", form.LblInfo.Text)
+
+                Dim package As String = actualizacion.path & actualizacion.nombre
+                IO.File.Delete(package)
+                Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
+                WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
+                Click(form.BtnInstalar)
+                WebRequest.DefaultWebProxy = proxy
+                Assert.Equal(20480, New IO.FileInfo(package).Length)
+                Assert.Equal("Descargado en " & package, form.LblInfo.Text)
+                Assert.True(form.MIAtras.Enabled)
+                Assert.Empty(Messages)
+                form.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NoUpdateWhenTheVersionIsNotNewerOrTheFileIsMissing()
+        Dim info As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location), "updates", "FileInfo.txt")
+        Dim served As String = IO.File.ReadAllText(info)
+        Try
+            Run(Sub()
+                    IO.File.WriteAllText(info, "BradeDex.CAB;" & cabVersion & ";\Temp\;20480")
+                    Dim form As FrmUpdate = CheckUpdates()
+                    Assert.False(form.BtnInstalar.Visible)
+                    Assert.Equal("No hay actualizaciones disponibles", form.LblInfo.Text)
+
+                    IO.File.Delete(info)
+                    CheckUpdates().Close()
+                    Assert.Equal({"Actualizacion no disponible"}, Messages)
+                    form.Close()
+                End Sub)
+        Finally
+            IO.File.WriteAllText(info, served)
+        End Try
+    End Sub
+End Class
