@@ -55,6 +55,7 @@ Public Class FrmIndex
 
             LabelVersion.Text = String.Format("V. {0}", cabVersion)
             Util.InitApplication()
+            _Jobs.Start()
 
         Catch ex As Exception
             Throw ex

@@ -64,6 +64,13 @@ Public Class RESTClient
         Return CType(JObject.Parse(Send("POST", "salesorders", JsonConvert.SerializeObject(order)))("docNumber"), String)
     End Function
 
+    Public Sub SendMessage(ByVal message As Message)
+        Dim o As New JObject
+        o("subject") = message.subject
+        o("text") = message.text
+        Send("POST", "messages", o.ToString())
+    End Sub
+
     Public Function TestConnection() As String
         Return Send("GET", "test", Nothing)
     End Function
