@@ -1,19 +1,13 @@
 Public Class MenuTests
 
-    Private Shared Sub SignIn(ByVal user As String, ByVal password As String)
-        _frmIndex.Show()
-        _frmIndex.TxtUserName.Text = user
-        Enter(_frmIndex.TxtPassword, password)
-    End Sub
-
     <Fact>
     Public Sub FuncionesNeedsAServerUserAndLeadsToSalesOrders()
         Run(Sub()
-                SignIn("0000", "0000")
+                SignInTests.SignIn("0000", "0000")
                 Assert.False(_MainMenuFrm.BtnTasks.Enabled)
                 Assert.True(_MainMenuFrm.BtnUpdates.Enabled And _MainMenuFrm.BtnHelp.Enabled)
 
-                SignIn("ana", "ana123")
+                SignInTests.SignIn("ana", "ana123")
                 Assert.True(_MainMenuFrm.BtnTasks.Enabled)
                 Click(_MainMenuFrm.BtnTasks)
                 Click(_frmMenuFunciones.BtnSalesOrders)

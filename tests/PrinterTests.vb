@@ -77,18 +77,9 @@ Public Class PrinterTests
                 form.Close()
 
                 IO.File.WriteAllText(port, "")
-                Dim order As New CreateSalesOrderFrm()
-                order.Show()
-                order.Initialize()
+                Dim order As CreateSalesOrderFrm = SalesOrderTests.NewOrder()
                 KeyUp(order, Keys.F6)
-                OnDialog(Of FindItemsFrm)(
-                    Sub(find)
-                        OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, "3"))
-                        find.TxtCriteria.Text = "MARTILLO"
-                        KeyUp(find, Keys.Enter)
-                        find.MitSelect.PerformClick()
-                    End Sub)
-                order.MIAdd.PerformClick()
+                SalesOrderTests.AddItem(order, "MARTILLO", "3")
                 order.MitSave.PerformClick()
                 order.Close()
 

@@ -1,6 +1,6 @@
 Public Class SalesOrderTests
 
-    Private Shared Function NewOrder() As CreateSalesOrderFrm
+    Friend Shared Function NewOrder() As CreateSalesOrderFrm
         Dim form As New CreateSalesOrderFrm()
         form.Show()
         form.Initialize()
@@ -10,7 +10,7 @@ Public Class SalesOrderTests
     ''' <summary>
     ''' Searches the item in FindItemsFrm, gives the quantity at the prompt and accepts.
     ''' </summary>
-    Private Shared Sub AddItem(ByVal form As CreateSalesOrderFrm, ByVal criteria As String, ByVal quantity As String)
+    Friend Shared Sub AddItem(ByVal form As CreateSalesOrderFrm, ByVal criteria As String, ByVal quantity As String)
         OnDialog(Of FindItemsFrm)(
             Sub(find)
                 OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, quantity))

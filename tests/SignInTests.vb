@@ -1,6 +1,6 @@
 Public Class SignInTests
 
-    Private Shared Sub SignIn(ByVal user As String, ByVal password As String)
+    Friend Shared Sub SignIn(ByVal user As String, ByVal password As String)
         _frmIndex.Show()
         _frmIndex.TxtUserName.Text = user
         Enter(_frmIndex.TxtPassword, password)
