@@ -51,7 +51,8 @@ Public Class StockCountingLineFrm
         TxtCriteria.Text = String.Empty
         TxtDescription.Text = String.Empty
         ' The storage bin is kept between items unless STC_STORAGEBIN_CONTROL_ARI is "Y". The
-        ' search controls below need the bin text when the counting controls bins, so they are set after this step.
+        ' search controls below need the bin text when the counting controls bins, so they are
+        ' set after this step.
         If StockCounting.STC_STORAGEBIN_CONTROL_ARI = "Y" Then
             TxtStorageBin.Text = String.Empty
         End If
