@@ -98,9 +98,11 @@ Public Module Harness
                     Server = New RestServer.Server(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location))
                     Server.Start(Port)
                     ' The program starts at its login screen, which reads the settings; the tests
-                    ' then point it at the stand-in and at a database of their own.
+                    ' then point it at the stand-in and at a database of their own, and give it the
+                    ' device's temporary folder.
                     _Definitions._frmIndex = New FrmIndex()
                     _Definitions._frmIndex.Show()
+                    IO.Directory.CreateDirectory(_Definitions.PathTemp)
                     _Definitions.EndPoint = "http://127.0.0.1:" & Port & "/"
                     _Definitions.fileSdf = IO.Path.Combine(IO.Path.GetTempPath(), "BradeDex.Tests." & Port & ".sdf")
                 Catch ex As Exception
