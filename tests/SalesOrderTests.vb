@@ -26,6 +26,14 @@ Public Class SalesOrderTests
         Run(Sub()
                 Dim form As CreateSalesOrderFrm = NewOrder()
                 Assert.Equal({"PEDIDO CONTADO", "PEDIDO CREDITO"}, CType(form.CmbDocumentType.DataSource, List(Of ListItemDto)).Select(Function(t) t.Value))
+                OnDialog(Of FindCustomersFrm)(
+                    Sub(find)
+                        find.TxtCriteria.Text = "clavo"
+                        KeyUp(find, Keys.Enter)
+                        find.MitSelect.PerformClick()
+                    End Sub)
+                Click(form.BtnSelectCustomer)
+                Assert.Equal("FERRETERIA EL CLAVO", form.TxtCustomer.Text)
                 KeyUp(form, Keys.F6)
                 Assert.Equal("CONSUMIDOR FINAL", form.TxtCustomer.Text)
                 AddItem(form, "MARTILLO", "2")
