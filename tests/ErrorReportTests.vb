@@ -13,7 +13,11 @@ Public Class ErrorReportTests
                 Excepciones.Show("Tercer fallo", 0, MessageBoxIcon.Error)
                 Assert.Equal(2, queueMessages.Count)
 
-                _Jobs.SendMessages(Nothing, EventArgs.Empty)
+                ' The timer that the login screen started sends them on its tick.
+                Dim timer As System.Windows.Forms.Timer = CType(GetType(_Jobs).GetField("timer", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), System.Windows.Forms.Timer)
+                Assert.True(timer.Enabled)
+                Assert.Equal(timeMiddleSendInfo, timer.Interval)
+                GetType(System.Windows.Forms.Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(timer, New Object() {EventArgs.Empty})
                 Assert.Empty(queueMessages)
                 Dim sent As JToken() = Server.Messages.Skip(received).ToArray()
                 Assert.Equal(2, sent.Length)
