@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the REST stand-in (stubs/RestServer) and BradeDex under Mono. Before that it points the
 # EndPoint setting at the stand-in, unless it already points at this machine, and gives the
-# program the device's \Temp folder.
+# program the device's \Temp folder, and the font file fonts.conf.
 set -euo pipefail
 cd "$(dirname "$0")"
 PORT=${PORT:-8090}
@@ -14,6 +14,7 @@ python3 - "$HOME/.mono/registry/CurrentUser/software/bradedex/values.xml" "http:
 import os, re, sys
 path, url = sys.argv[1:]
 text = open(path).read() if os.path.exists(path) else "<values>\n</values>\n"
+text = text.replace("<values/>", "<values>\n</values>")
 found = re.search(r'<value name="EndPoint"\s+type="string">([^<]*)</value>', text)
 if found and re.match(r"http://(127\.0\.0\.1|localhost)[:/]", found.group(1)):
     sys.exit()
@@ -27,4 +28,4 @@ mono stubs/RestServer/bin/Debug/net48/RestServer.exe "$PORT" &
 server=$!
 trap 'kill $server' EXIT
 sleep 1
-http_proxy=http://127.0.0.1:$PORT MONO_IOMAP=all mono src/bin/Debug/net48/BradeDex.exe
+FONTCONFIG_FILE=$PWD/fonts.conf http_proxy=http://127.0.0.1:$PORT MONO_IOMAP=all mono src/bin/Debug/net48/BradeDex.exe

@@ -17,9 +17,10 @@ Public Class OptionsTests
         Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\BradeDex")
         Dim before As Object() = {key.GetValue("WorkOffLine"), key.GetValue("EndPoint")}
         key.Close()
+        Dim stub As String = Nothing
         Try
             Run(Sub()
-                    Dim stub As String = EndPoint
+                    stub = EndPoint
                     Dim form As New FrmOptions()
                     form.Show()
                     form.Initialize()
@@ -35,10 +36,12 @@ Public Class OptionsTests
                     Call New Util().InitApplication()
                     Assert.Equal("http://127.0.0.1:1/saved/", EndPoint)
                     Assert.Equal(saved, WorkOffLine)
-                    EndPoint = stub
                     form.Close()
                 End Sub)
         Finally
+            If stub IsNot Nothing Then
+                EndPoint = stub
+            End If
             key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\BradeDex")
             For Each pair In {"WorkOffLine", "EndPoint"}.Zip(before, Function(n, v) New KeyValuePair(Of String, Object)(n, v))
                 If pair.Value Is Nothing Then
