@@ -1,14 +1,18 @@
 #!/bin/bash
 # Starts the REST stand-in (stubs/RestServer) and BradeDex under Mono. Before that it points the
 # EndPoint setting at the stand-in, unless it already points at this machine, and gives the
-# program the device's \Temp folder, and the font file fonts.conf.
+# program the device's \Temp folder, its print tools (stubs/PowerTools) and the font file fonts.conf.
 set -euo pipefail
 cd "$(dirname "$0")"
 PORT=${PORT:-8090}
 
 dotnet build -v q stubs/RestServer/RestServer.vbproj
+dotnet build -v q stubs/PowerTools/PowerTools.vbproj
 dotnet build -v q src/BradeDex.vbproj
-mkdir -p /Temp
+mkdir -p /Temp "/Program Files/Power Tools"
+for tool in IrDAPrintCE BTPrint; do
+    cp stubs/PowerTools/bin/Debug/net48/PowerTools.exe "/Program Files/Power Tools/$tool.exe"
+done
 
 python3 - "$HOME/.mono/registry/CurrentUser/software/bradedex/values.xml" "http://127.0.0.1:$PORT/" <<'PY'
 import os, re, sys
