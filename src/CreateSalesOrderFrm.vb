@@ -146,9 +146,13 @@ Public Class CreateSalesOrderFrm
                 ' Initialize swaps in a new Document, so the saved lines and customer are dropped
                 ' only after the server has returned a number. If CreateSalesOrder throws, the
                 ' catch below keeps the order so it can be sent again. The order is printed once,
-                ' on the default printer, before it is dropped.
-                Print(SQLClient.GetDefaultPrinter())
-                Initialize()
+                ' on the default printer, before it is dropped; a failed print drops it too, so a
+                ' numbered order is never sent again.
+                Try
+                    Print(SQLClient.GetDefaultPrinter())
+                Finally
+                    Initialize()
+                End Try
 
             End If
 

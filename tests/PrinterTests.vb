@@ -93,25 +93,61 @@ Public Class PrinterTests
     End Sub
 
     ''' <summary>
-    ''' The IrDA and Bluetooth tools are the device's: the print stops at their start, after the
-    ''' text has been written to the file handed to them.
+    ''' The driver hands its text to the device's IrDA or Bluetooth tool, by port type. Their
+    ''' stand-in, put in place as start.sh does, appends what it prints to /Temp/tool.txt.
     ''' </summary>
     <Fact>
-    Public Sub HoneywellTextIsWrittenForThePortTypesTool()
-        Dim printer As New PmImpresoraBE("Ruta", "Honeywell", Printing.TipoPuerto.Bluetooth, DBNull.Value, 32, "N")
-        Dim order As New TSLS_SALES_ORDERS()
-        order.TDCT_DOCUMENTS.DOC_NUMBER = "PR000042"
-        Dim written As New List(Of String)
-        For Each job As Action In {Sub() Call New Printing().TestPage(printer), Sub() Call New Printing().PrintSalesOrder(printer, order, 2)}
-            IO.Directory.CreateDirectory(PathTemp)
-            Dim before As String() = IO.Directory.GetFiles(PathTemp)
-            Assert.ThrowsAny(Of Exception)(job)
-            Dim file As String = IO.Directory.GetFiles(PathTemp).Except(before).Single()
-            written.Add(IO.File.ReadAllText(file))
-            IO.File.Delete(file)
+    Public Sub HoneywellTextReachesThePortTypesTool()
+        Run(Sub()
+                IO.Directory.CreateDirectory("\Program Files\Power Tools")
+                For Each tool As String In {"IrDAPrintCE", "BTPrint"}
+                    IO.File.Copy(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(PrinterTests).Assembly.Location), "PowerTools.exe"), "\Program Files\Power Tools\" & tool & ".exe", True)
+                    IO.File.Delete("/Temp/" & tool & ".txt")
+                Next
+                Dim order As New TSLS_SALES_ORDERS()
+                order.TDCT_DOCUMENTS.DOC_NUMBER = "PR000042"
+                Call New Printing().TestPage(New PmImpresoraBE("Ruta", "Honeywell", Printing.TipoPuerto.IrDA, DBNull.Value, 32, "N"))
+                Call New Printing().PrintSalesOrder(New PmImpresoraBE("Ruta", "Honeywell", Printing.TipoPuerto.Bluetooth, DBNull.Value, 32, "N"), order, 2)
+                Assert.Contains("Test page", Printed("IrDAPrintCE"))
+                Assert.Equal(2, Printed("BTPrint").Split({"Pedido No. PR000042"}, StringSplitOptions.None).Length - 1)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' What the tool's stand-in printed, once it has run: it runs apart from the program.
+    ''' </summary>
+    Private Shared Function Printed(ByVal tool As String) As String
+        Dim file As String = "/Temp/" & tool & ".txt"
+        For i As Integer = 1 To 100
+            If IO.File.Exists(file) AndAlso New IO.FileInfo(file).Length > 0 Then
+                Return IO.File.ReadAllText(file)
+            End If
+            Thread.Sleep(100)
         Next
-        Assert.Contains("Test page", written(0))
-        Assert.Equal(2, written(1).Split({"Pedido No. PR000042"}, StringSplitOptions.None).Length - 1)
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub AFailedPrintShowsItsErrorAndStillDropsTheNumberedOrder()
+        Run(Sub()
+                Dim port As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString(), "port")
+                Dim form As FrmOptions = Options()
+                OnDialog(Of frmImpresora)(Sub(dialog) Fill(dialog, "Caja", "CFPrinterASCII", port, "32", True))
+                Click(form.BtnAgregar)
+                form.Close()
+
+                Dim orders As Integer = Server.Orders.Count
+                Dim order As CreateSalesOrderFrm = SalesOrderTests.NewOrder()
+                KeyUp(order, Keys.F6)
+                SalesOrderTests.AddItem(order, "MARTILLO", "1")
+                order.MitSave.PerformClick()
+                order.MitSave.PerformClick()
+                Assert.Equal(orders + 1, Server.Orders.Count)
+                Assert.Contains(port, Messages(2))
+                Assert.Equal("Consulte el cliente", Messages(3))
+                Assert.Equal("", order.TxtCustomer.Text)
+                order.Close()
+            End Sub)
     End Sub
 
     <Fact>
