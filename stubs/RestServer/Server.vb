@@ -29,10 +29,6 @@ Public Class Server
         worker.Start()
     End Sub
 
-    Public Sub [Stop]()
-        listener.Close()
-    End Sub
-
     Private Sub Serve()
         While True
             Dim context As HttpListenerContext
