@@ -19,7 +19,8 @@ Module _Update
 
         Sub New(ByVal o As String)
             Dim aux As String() = o.Split(";"c)
-            _nombre = aux(0)
+            ' Only the file name is taken, so the package cannot be written outside its folder.
+            _nombre = IO.Path.GetFileName(aux(0))
             _atributos = aux(1)
             _path = aux(2)
             _size = CInt(aux(3))
@@ -27,8 +28,9 @@ Module _Update
             If _atributos <= _Definitions.cabVersion Then
                 _estado = TipoUpdate.Instalado
             End If
-            If Not (IO.Directory.Exists(_path)) Then
-                _path = _Definitions.PathTemp
+            ' A folder that is missing or outside the temporary folder gives way to the latter.
+            If Not (IO.Directory.Exists(_path)) OrElse Not IO.Path.GetFullPath(_path).StartsWith(IO.Path.GetFullPath(_Definitions.PathTemp & "\")) Then
+                _path = _Definitions.PathTemp & "\"
             End If
         End Sub
 
@@ -110,25 +112,24 @@ Module _Update
                         IO.File.Delete(_Definitions.PathTemp & "\" & fileInfo)
                     End If
 
-                    Dim fileStream As IO.FileStream = New IO.FileStream(_Definitions.PathTemp & "\" & fileInfo, IO.FileMode.CreateNew, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
-                    While (count > 0)
-                        fileStream.Write(buffer, 0, count)
-                        count = reader.Read(buffer, 0, buffer.Length)
-                    End While
-                    fileStream.Close()
+                    Using fileStream As IO.FileStream = New IO.FileStream(_Definitions.PathTemp & "\" & fileInfo, IO.FileMode.CreateNew, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+                        While (count > 0)
+                            fileStream.Write(buffer, 0, count)
+                            count = reader.Read(buffer, 0, buffer.Length)
+                        End While
+                    End Using
 
-                    Dim objReader As System.IO.StreamReader
-                    objReader = IO.File.OpenText(_Definitions.PathTemp & "\" & fileInfo)
+                    Using objReader As System.IO.StreamReader = IO.File.OpenText(_Definitions.PathTemp & "\" & fileInfo)
 
-                    While objReader.EndOfStream = False
-                        output = objReader.ReadLine()
-                        Dim vec As String() = output.Split(";"c)
-                        If vec.Length > 2 Then
-                            L_Info = New _Update.InfoUpdate(output)
-                            Exit While
-                        End If
-                    End While
-                    objReader.Close()
+                        While objReader.EndOfStream = False
+                            output = objReader.ReadLine()
+                            Dim vec As String() = output.Split(";"c)
+                            If vec.Length > 3 Then
+                                L_Info = New _Update.InfoUpdate(output)
+                                Exit While
+                            End If
+                        End While
+                    End Using
                     Return L_Info
                 End Using
             End Using
@@ -152,19 +153,20 @@ Module _Update
                         IO.File.Delete(o.path & o.nombre)
                     End If
 
-                    Dim fileStream As IO.FileStream = New IO.FileStream(o.path & o.nombre, IO.FileMode.CreateNew, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
-                    Dim tmp As Double
-                    While (count > 0)
-                        fileStream.Write(buffer, 0, count)
-                        count = reader.Read(buffer, 0, buffer.Length)
-                        tmp = count / 1000
-                        If (ProgressBarParcial.Value + tmp) <= ProgressBarParcial.Maximum Then
-                            ProgressBarParcial.Value = CInt(ProgressBarParcial.Value + tmp)
-                        End If
-                        label.Text = String.Format("{0}{1}Descargando {2} KB de {3} KB", o.nombre, vbCrLf, ProgressBarParcial.Value, ProgressBarParcial.Maximum)
-                        label.Refresh()
-                    End While
-                    fileStream.Close()
+                    Using fileStream As IO.FileStream = New IO.FileStream(o.path & o.nombre, IO.FileMode.CreateNew, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
+                        ' Kilobytes written so far.
+                        Dim tmp As Double
+                        While (count > 0)
+                            fileStream.Write(buffer, 0, count)
+                            tmp = tmp + count / 1000
+                            count = reader.Read(buffer, 0, buffer.Length)
+                            If tmp <= ProgressBarParcial.Maximum Then
+                                ProgressBarParcial.Value = CInt(tmp)
+                            End If
+                            label.Text = String.Format("{0}{1}Descargando {2} KB de {3} KB", o.nombre, vbCrLf, ProgressBarParcial.Value, ProgressBarParcial.Maximum)
+                            label.Refresh()
+                        End While
+                    End Using
                 End Using
             End Using
         Catch ex As Exception

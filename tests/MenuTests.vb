@@ -1,4 +1,5 @@
 Public Class MenuTests
+    Private Shared ReadOnly Info As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location), "updates", "FileInfo.txt")
 
     <Fact>
     Public Sub FuncionesNeedsAServerUserAndLeadsToSalesOrders()
@@ -41,45 +42,60 @@ Public Class MenuTests
         Return form
     End Function
 
+    ''' <summary>
+    ''' Taps Instalar, with the stand-in as proxy, into a package file removed first.
+    ''' </summary>
+    Private Shared Sub Install(ByVal form As FrmUpdate, ByVal package As String)
+        IO.File.Delete(package)
+        Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
+        WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
+        Click(form.BtnInstalar)
+        WebRequest.DefaultWebProxy = proxy
+        Assert.Equal(20480, New IO.FileInfo(package).Length)
+        Assert.Equal("Descargado en " & package, form.LblInfo.Text)
+    End Sub
+
     <Fact>
     Public Sub PendingVersionIsOfferedAndDownloaded()
-        Run(Sub()
-                Dim form As FrmUpdate = CheckUpdates()
-                Assert.True(form.BtnInstalar.Visible)
-                Assert.Equal("BradeDex.CAB" & vbCrLf & "Version 1.0.1.0", form.LblInfo.Text)
+        Dim served As String = IO.File.ReadAllText(Info)
+        Try
+            Run(Sub()
+                    Dim form As FrmUpdate = CheckUpdates()
+                    Assert.True(form.BtnInstalar.Visible)
+                    Assert.Equal("BradeDex.CAB" & vbCrLf & "Version 1.0.1.0", form.LblInfo.Text)
+                    Install(form, actualizacion.path & actualizacion.nombre)
+                    Assert.True(form.MIAtras.Enabled)
+                    form.Close()
 
-                Dim package As String = actualizacion.path & actualizacion.nombre
-                IO.File.Delete(package)
-                Dim proxy As IWebProxy = WebRequest.DefaultWebProxy
-                WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & Port)
-                Click(form.BtnInstalar)
-                WebRequest.DefaultWebProxy = proxy
-                Assert.Equal(20480, New IO.FileInfo(package).Length)
-                Assert.Equal("Descargado en " & package, form.LblInfo.Text)
-                Assert.True(form.MIAtras.Enabled)
-                Assert.Empty(Messages)
-                form.Close()
-            End Sub)
+                    ' A folder that the device lacks gives way to its temporary folder.
+                    IO.File.WriteAllText(Info, "BradeDex.CAB;1.0.1.0;\NoDir\;20480")
+                    form = CheckUpdates()
+                    Install(form, PathTemp & "\BradeDex.CAB")
+                    Assert.Empty(Messages)
+                    form.Close()
+                End Sub)
+        Finally
+            IO.File.WriteAllText(Info, served)
+        End Try
     End Sub
 
     <Fact>
     Public Sub NoUpdateWhenTheVersionIsNotNewerOrTheFileIsMissing()
-        Dim info As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(Harness).Assembly.Location), "updates", "FileInfo.txt")
-        Dim served As String = IO.File.ReadAllText(info)
+        Dim served As String = IO.File.ReadAllText(Info)
         Try
             Run(Sub()
-                    IO.File.WriteAllText(info, "BradeDex.CAB;" & cabVersion & ";\Temp\;20480")
+                    IO.File.WriteAllText(Info, "BradeDex.CAB;" & cabVersion & ";\Temp\;20480")
                     Dim form As FrmUpdate = CheckUpdates()
                     Assert.False(form.BtnInstalar.Visible)
                     Assert.Equal("No hay actualizaciones disponibles", form.LblInfo.Text)
 
-                    IO.File.Delete(info)
+                    IO.File.Delete(Info)
                     CheckUpdates().Close()
                     Assert.Equal({"Actualizacion no disponible"}, Messages)
                     form.Close()
                 End Sub)
         Finally
-            IO.File.WriteAllText(info, served)
+            IO.File.WriteAllText(Info, served)
         End Try
     End Sub
 End Class
