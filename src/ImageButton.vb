@@ -61,9 +61,10 @@ Public Class ImageButton
         Me.ImageEnable = New Bitmap(Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(_imgEnabled))
         Me.imageDisable = New Bitmap(Reflection.Assembly.GetExecutingAssembly().GetManifestResourceStream(_imgDisabled))
         ' Zoom drops in steps of 1/16 until a 10% top margin, the font size and the scaled image
-        ' height fit the height, and the scaled image height fits the width. Example: height 60,
-        ' font 8, image 48 gives 6+8+48=62, so zoom becomes 0.9375 and 6+8+45=59 fits.
-        While ((Me.Height * 0.1) + f.Size + (Me.ImageEnable.Height * zoom) > Me.Height) Or ((Me.ImageEnable.Height * zoom) > Me.Width)
+        ' height fit the height, and the scaled image height fits the width, but not below 0.
+        ' Example: height 60, font 8, image 48 gives 6+8+48=62, so zoom becomes 0.9375 and
+        ' 6+8+45=59 fits.
+        While (((Me.Height * 0.1) + f.Size + (Me.ImageEnable.Height * zoom) > Me.Height) Or ((Me.ImageEnable.Height * zoom) > Me.Width)) And zoom > 0
             zoom = zoom - 0.0625
         End While
         _ImageAlign = Align.TopCenter
@@ -74,8 +75,10 @@ Public Class ImageButton
         Try
             ' Java Like Double Buffering Technique
             ' Create Bitmap and surface for painting
-            If _M_bmpOffscreen Is Nothing Then
-                ' Created only on the first paint, so it keeps the client size of that moment.
+            If _M_bmpOffscreen Is Nothing OrElse _M_bmpOffscreen.Size <> Me.ClientSize Then
+                ' Created again whenever the client size has changed, so a resized button is
+                ' painted whole.
+                If _M_bmpOffscreen IsNot Nothing Then _M_bmpOffscreen.Dispose()
                 _M_bmpOffscreen = New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height)
             End If
             Using g As Graphics = Graphics.FromImage(_M_bmpOffscreen)
@@ -110,6 +113,7 @@ Public Class ImageButton
                 ' The face uses the parent's back color. With no parent this throws, and the catch
                 ' below skips the whole paint.
                 g.FillRectangle(backbrush, ImageClientRectangle)
+                backbrush.Dispose()
                 ' END -- Pinta el fondo
 
                 ' START - Inserta imagen en el boton
@@ -240,6 +244,7 @@ Public Class ImageButton
                     Else
                         g.DrawString(_Caption, f, foreBrush, iTextAlign_X + 1, iTextAlign_Y + 1)
                     End If
+                    foreBrush.Dispose()
 
                 End If
                 ' Pressing takes focus so the black border, drawn only while focused, appears in
@@ -251,9 +256,9 @@ Public Class ImageButton
 
                 ' Draw Border
                 If Me.Border And Me.Focused Then
-                    g.DrawRectangle(New Pen(Color.Black), ImageClientRectangle)
+                    g.DrawRectangle(Pens.Black, ImageClientRectangle)
                 Else
-                    g.DrawRectangle(New Pen(Color.White), ImageClientRectangle)
+                    g.DrawRectangle(Pens.White, ImageClientRectangle)
                 End If
 
                 ' Copy Bitmap to Screen
@@ -279,11 +284,14 @@ Public Class ImageButton
         _BPushed = True
         ' Repaints at once to show the pressed state.
         Invalidate()
+        MyBase.OnMouseDown(e)
     End Sub
 
     Protected Overrides Sub OnMouseUp(ByVal e As System.Windows.Forms.MouseEventArgs)
-        ' Clears the flag without invalidating, so the unpressed look appears on the next repaint.
+        ' Clears the flag and repaints, so the unpressed look appears at once.
         _BPushed = False
+        Invalidate()
+        MyBase.OnMouseUp(e)
     End Sub
 
     Public Shadows Sub Me_OnKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
@@ -319,8 +327,9 @@ Public Class ImageButton
     ''' GetPixel.
     ''' </summary>
     Private Function BackgroundImageColor(ByVal _image As Image) As System.Drawing.Color
-        Dim bmp As New Bitmap(_image)
-        Return bmp.GetPixel(0, 0)
+        Using bmp As New Bitmap(_image)
+            Return bmp.GetPixel(0, 0)
+        End Using
     End Function
 
     Public Property ImageEnable() As Image

@@ -74,7 +74,7 @@ Public Module Harness
         KeyUp(box, Keys.Enter)
     End Sub
 
-    Private Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal args As EventArgs)
         Try
             GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, New Object() {args})
         Catch ex As Reflection.TargetInvocationException

@@ -25,6 +25,32 @@ Public Class MenuTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TilesRaiseTheirMouseEventsAndRepaintWhenReleasedOrResized()
+        Run(Sub()
+                SignInTests.SignIn("0000", "0000")
+                Dim tile As ImageButton = _MainMenuFrm.BtnHelp
+                Dim seen As New List(Of String)
+                AddHandler tile.MouseDown, Sub() seen.Add("down")
+                AddHandler tile.MouseUp, Sub() seen.Add("up")
+                AddHandler tile.Invalidated, Sub() seen.Add("repaint")
+                Raise(tile, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                Raise(tile, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                Assert.Equal({"repaint", "down", "repaint", "up"}, seen)
+
+                ' Painted once, then made wider: the new part is painted too.
+                Dim size As Size = tile.Size
+                Using shot As New Bitmap(size.Width + 20, size.Height), g As Graphics = Graphics.FromImage(shot)
+                    Raise(tile, "OnPaint", New PaintEventArgs(g, tile.ClientRectangle))
+                    tile.Width = size.Width + 20
+                    g.Clear(Color.Magenta)
+                    Raise(tile, "OnPaint", New PaintEventArgs(g, tile.ClientRectangle))
+                    tile.Size = size
+                    Assert.NotEqual(Color.Magenta.ToArgb(), shot.GetPixel(size.Width + 10, size.Height \ 2).ToArgb())
+                End Using
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' Opens Actualizar as the user does and waits for its check, which reaches the update server
     ''' through the stand-in as proxy.
