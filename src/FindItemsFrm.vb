@@ -177,6 +177,7 @@ Public Class FindItemsFrm
                         End If
 
                         Dim numberInt As Integer = Integer.Parse(NumberStr)
+                        If numberInt <= 0 Then Throw New Exception("Cantidad no valida")
 
                         ' The check counts units already in the order for the same ITM_ID. With a
                         ' stock of 10, 4 already added and 7 requested, 11 exceeds 10, so the

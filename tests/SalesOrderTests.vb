@@ -78,6 +78,7 @@ Public Class SalesOrderTests
                 find.TxtCriteria.Text = "TUERCA"
                 KeyUp(find, Keys.Enter)
 
+                OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, "0"))
                 OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, "9"))
                 OnDialog(Of FrmInputBox)(Sub(box) Enter(box.TxtInput, "8"))
                 find.TxtCriteria.Text = "MARTILLO"
@@ -90,6 +91,7 @@ Public Class SalesOrderTests
                 KeyUp(find, Keys.Enter)
                 Assert.Equal("8 Productos", find.LblSummary.Text)
                 Assert.Equal({"El producto no tiene Stock disponible",
+                              "Cantidad no valida",
                               "El stock disponible (8) es menor a las unidades solicitadas (9)",
                               "El stock disponible (8) es menor a las unidades solicitadas (9)"}, Messages)
                 find.Close()
