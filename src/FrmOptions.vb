@@ -16,9 +16,7 @@ Public Class FrmOptions
 
     Public Sub Initialize()
         ApplyRole()
-        If WorkOffLine = True Then
-            chkInfoOnline.Checked = True
-        End If
+        chkInfoOnline.Checked = WorkOffLine
         LblTestConnection.Text = String.Empty
         TxtEndPoint.Text = EndPoint
         ConsultarImpresoras()
@@ -288,7 +286,7 @@ Public Class FrmOptions
             End If
 
         Catch ex As Exception
-            Debug.WriteLine(sender.GetType)
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub

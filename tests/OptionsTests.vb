@@ -13,6 +13,20 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub ACancelledTickIsNotShownAtTheNextOpen()
+        Run(Sub()
+                SignInTests.SignIn("0000", "0000")
+                WorkOffLine = False
+                Click(_MainMenuFrm.BtnOptions)
+                _frmOptions.chkInfoOnline.Checked = True
+                _frmOptions.MICancel.PerformClick()
+                Click(_MainMenuFrm.BtnOptions)
+                Assert.False(_frmOptions.chkInfoOnline.Checked)
+                _frmOptions.MICancel.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SavedOptionsAreReadAtTheNextStart()
         Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\\BradeDex")
         Dim before As Object() = {key.GetValue("WorkOffLine"), key.GetValue("EndPoint")}
