@@ -149,6 +149,7 @@ Public Class FrmInventoryMenu
         Dim stockCurrent As StockCurrentFrm = New StockCurrentFrm()
         stockCurrent.Initialize()
         stockCurrent.ShowDialog()
+        stockCurrent.Dispose()
     End Sub
 
     Private Sub StockCurrentFrm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStockCurrent.Click

@@ -36,9 +36,9 @@ Public Class HoneywellPrinter
             Next
             Send(str)
         Catch ex As Exception
-            ' Failures whose message mentions Win32Exception are shown to the user instead of
-            ' rethrown.
-            If ex.Message.IndexOf("Win32Exception") >= 0 Then
+            ' A Win32Exception, such as a print tool that is missing or fails to start, or a failure
+            ' whose message mentions one, is shown to the user instead of rethrown.
+            If TypeOf ex Is System.ComponentModel.Win32Exception OrElse ex.Message.IndexOf("Win32Exception") >= 0 Then
                 MessageBox.Show("No se pudo establecer comunicacion con la impresora", "Impresion", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Else
                 Throw ex
@@ -66,7 +66,8 @@ Public Class HoneywellPrinter
             ' The file is flushed before the tool starts, so the whole ticket is on disk when
             ' the tool reads it.
             sw.Flush()
-            Process.Start(IrDAPath, pathtotaip)
+            Using tool As Process = Process.Start(IrDAPath, pathtotaip)
+            End Using
         End Using
     End Sub
 

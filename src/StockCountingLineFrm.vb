@@ -252,6 +252,7 @@ Public Class StockCountingLineFrm
             Find()
 
         End If
+        FrmStockCurrentFrm.Dispose()
     End Sub
 
     Private Sub TxtStorageBin_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtStorageBin.KeyUp

@@ -34,6 +34,7 @@ Public Class Util
         If key Is Nothing Then
             key = Registry.CurrentUser.CreateSubKey("SOFTWARE\\BradeDex")
         End If
+        key.Close()
         key = Registry.CurrentUser.OpenSubKey("SOFTWARE\\BradeDex", True)
         ' The defaults apply when a value is missing.
         _Definitions.WorkOffLine = CType(key.GetValue("WorkOffLine", False), Boolean)
