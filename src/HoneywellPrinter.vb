@@ -66,6 +66,7 @@ Public Class HoneywellPrinter
             ' The file is flushed before the tool starts, so the whole ticket is on disk when
             ' the tool reads it.
             sw.Flush()
+            ' The tool runs on its own; its process object is released at once.
             Using tool As Process = Process.Start(IrDAPath, pathtotaip)
             End Using
         End Using
