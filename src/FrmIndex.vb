@@ -124,9 +124,8 @@ Public Class FrmIndex
     End Sub
 
     Private Sub FrmIndex_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        ' Key codes 38, 40 and 13 are Up, Down and Enter. KeyPreview lets the form see them before
-        ' the focused control does.
-        If e.KeyCode = 38 Or e.KeyCode = 40 Or e.KeyCode = 13 Then
+        ' KeyPreview lets the form see Up, Down and Enter before the focused control does.
+        If e.KeyCode = Keys.Up Or e.KeyCode = Keys.Down Or e.KeyCode = Keys.Enter Then
             Util.SelectNextControlFocusable(Me, MyBase.Controls, openControl, e)
         End If
     End Sub
@@ -168,7 +167,7 @@ Public Class FrmIndex
 
 
     Private Sub TxtUserName_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtUserName.KeyUp
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             TxtPassword.Focus()
         Else
 
@@ -176,7 +175,7 @@ Public Class FrmIndex
     End Sub
 
     Private Sub TxtPassword_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtPassword.KeyUp
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Form_Action()
         Else
 

@@ -117,8 +117,8 @@ Partial Public Class FrmMenuFunciones
                         End If
                     Next
                 End If
-                ' 40 is Keys.Down. The bound keeps focus from moving past the last placed button.
-                If e.KeyCode = 40 And aControl.Tag + columns <= count Then 'Abajo
+                ' The bound keeps focus from moving past the last placed button.
+                If e.KeyCode = Windows.Forms.Keys.Down And aControl.Tag + columns <= count Then 'Abajo
                     Dim anotherControl As Control
                     For Each anotherControl In Me.Controls
                         If anotherControl.GetType().Name = "ImageButton" And anotherControl.Tag = aControl.Tag + columns Then

@@ -304,8 +304,8 @@ Partial Public Class FrmMenuPrincipal
                         End If
                     Next
                 End If
-                ' 40 is Keys.Down. The bound stops at the last placed button.
-                If e.KeyCode = 40 And aControl.Tag + columns <= count Then 'Abajo
+                ' The bound stops at the last placed button.
+                If e.KeyCode = Windows.Forms.Keys.Down And aControl.Tag + columns <= count Then 'Abajo
                     Dim anotherControl As Control
                     For Each anotherControl In Me.Controls
                         If anotherControl.GetType().Name = "ImageButton" And anotherControl.Tag = aControl.Tag + columns Then

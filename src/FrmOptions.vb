@@ -170,7 +170,7 @@ Public Class FrmOptions
     End Sub
     Private Sub BtnAgregar_Click(sender As System.Object, e As System.EventArgs) Handles BtnAgregar.Click
         Try
-            Dim add As New frmImpresora(0, Nothing)
+            Dim add As New frmImpresora(frmImpresora.ActionForm.Agregar, Nothing)
             ' The printer list is only reloaded when the add dialog returns OK.
             If add.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'agrego una nueva impresora, vuevo a consultar las impresoras

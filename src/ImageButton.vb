@@ -295,15 +295,15 @@ Public Class ImageButton
     End Sub
 
     Public Shadows Sub Me_OnKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
-        ' Key code 13 is Enter. It marks the button pressed without a repaint.
-        If e.KeyCode = 13 Then
+        ' Enter marks the button pressed without a repaint.
+        If e.KeyCode = Keys.Enter Then
             _BPushed = True
         End If
     End Sub
 
     Public Shadows Sub Me_OnKeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyUp
         ' The button is released only if the control still has focus.
-        If e.KeyCode = 13 And Me.Focused Then
+        If e.KeyCode = Keys.Enter And Me.Focused Then
             _BPushed = False
         End If
     End Sub
