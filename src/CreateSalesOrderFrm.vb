@@ -38,7 +38,7 @@ Public Class CreateSalesOrderFrm
         Me.DataGridItems.TableStyles.Add(MyTableStyle)
     End Sub
 
-    Private Sub FormSharedTicket_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CreateSalesOrderFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             AddCustomDataTableStyle()
 
@@ -57,7 +57,7 @@ Public Class CreateSalesOrderFrm
 
     End Sub
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
+    Private Sub MitBackForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
         Dim result As DialogResult = MessageBox.Show("Esta seguro de salir?", "Confirmar", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If (result = Windows.Forms.DialogResult.Yes) Then
             Me.Hide()

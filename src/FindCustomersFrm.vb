@@ -87,7 +87,7 @@ Public Class FindCustomersFrm
     End Sub
 
 
-    Private Sub PbxSearch_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PbxSearch.Click
+    Private Sub PbxSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PbxSearch.Click
         Find()
     End Sub
 End Class

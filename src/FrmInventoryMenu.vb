@@ -95,7 +95,7 @@ Public Class FrmInventoryMenu
         Me.Hide()
     End Sub
 
-    Private Sub MIAtras_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
+    Private Sub MitBackForm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
         Me.BackForm_Action()
     End Sub
 
@@ -105,7 +105,7 @@ Public Class FrmInventoryMenu
     ''' and Down jump one row by Tag, and do nothing when the target is outside 1..count. A disabled
     ''' target leaves focus where it is.
     ''' </summary>
-    Private Sub FrmIndex_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmMenu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         For Each focusedControl As Control In Me.Controls
             If focusedControl.Focused Then
                 focusedControl.Invalidate()
@@ -152,11 +152,11 @@ Public Class FrmInventoryMenu
         stockCurrent.Dispose()
     End Sub
 
-    Private Sub StockCurrentFrm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStockCurrent.Click
+    Private Sub BtnStockCurrent_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStockCurrent.Click
         Me.StockCurrentFrm_Action()
     End Sub
 
-    Private Sub StockCurrentFrm_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnStockCurrent.KeyUp
+    Private Sub BtnStockCurrent_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnStockCurrent.KeyUp
         If e.KeyCode = Keys.Enter Then
             Me.StockCurrentFrm_Action()
         Else
@@ -167,7 +167,7 @@ Public Class FrmInventoryMenu
     ''' <summary>
     ''' Repaints the tile whenever focus enters or leaves it.
     ''' </summary>
-    Private Sub StockCurrentFrm_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStockCurrent.LostFocus, BtnStockCurrent.GotFocus
+    Private Sub BtnStockCurrent_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStockCurrent.LostFocus, BtnStockCurrent.GotFocus
         Me.BtnStockCurrent.Invalidate()
     End Sub
 

@@ -84,7 +84,7 @@ Public Class FrmMenuConsultas
     ''' KeyPreview is set, so this runs before the focused tile gets the key. Left and Right follow
     ''' tab order and wrap; Up and Down move one row via Tag.
     ''' </summary>
-    Private Sub FrmIndex_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub FrmMenu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         For Each focusedControl As Control In Me.Controls
             If focusedControl.Focused Then
                 focusedControl.Invalidate()

@@ -94,7 +94,7 @@ Partial Public Class FrmMenuFunciones
     ''' KeyPreview is set, so the form sees arrow keys before the focused button does. Left and
     ''' Right follow tab order and wrap around. Up and Down jump a whole row by Tag.
     ''' </summary>
-    Private Sub FrmIndex_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmMenu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim aControl As Control
         For Each aControl In Me.Controls
             If aControl.Focused Then

@@ -196,7 +196,7 @@ Partial Public Class FrmMenuPrincipal
     End Sub
 #End Region
 
-#Region "BtnConfiguracion Section"
+#Region "BtnOptions Section"
     Private Sub FrmOptions_Action()
         If _frmOptions Is Nothing Then _frmOptions = New FrmOptions
 
@@ -206,7 +206,7 @@ Partial Public Class FrmMenuPrincipal
 
         _frmOptions.Initialize()
     End Sub
-    Private Sub btnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOptions.Click
+    Private Sub BtnOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOptions.Click
         FrmOptions_Action()
     End Sub
     Private Sub BtnOptions_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnOptions.KeyUp
@@ -216,13 +216,13 @@ Partial Public Class FrmMenuPrincipal
             'Do Nothing
         End If
     End Sub
-    Private Sub BtnConfiguracion_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOptions.GotFocus, _
+    Private Sub BtnOptions_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnOptions.GotFocus, _
                                                                                                                  BtnOptions.LostFocus
         BtnOptions.Invalidate()
     End Sub
 #End Region
 
-#Region "BtnActualizacion Section"
+#Region "BtnUpdates Section"
     Private Sub FrmUpdate_Action()
         If _frmUpdate Is Nothing Then _frmUpdate = New FrmUpdate
 
@@ -232,23 +232,23 @@ Partial Public Class FrmMenuPrincipal
 
         _frmUpdate.Initialize()
     End Sub
-    Private Sub BtnActualizacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpdates.Click
+    Private Sub BtnUpdates_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpdates.Click
         FrmUpdate_Action()
     End Sub
-    Private Sub BtnActualizacion_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnUpdates.KeyUp
+    Private Sub BtnUpdates_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnUpdates.KeyUp
         If e.KeyCode = Windows.Forms.Keys.Enter Then
             FrmUpdate_Action()
         Else
             'Do Nothing
         End If
     End Sub
-    Private Sub BtnActualizacion_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnUpdates.GotFocus, _
+    Private Sub BtnUpdates_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnUpdates.GotFocus, _
                                                                                                                  BtnUpdates.LostFocus
         BtnUpdates.Invalidate()
     End Sub
 #End Region
 
-#Region "BtnAyuda Section"
+#Region "BtnHelp Section"
     Private Sub FrmHelp_Action()
         If _frmHelp Is Nothing Then _frmHelp = New FrmHelp
 
@@ -259,17 +259,17 @@ Partial Public Class FrmMenuPrincipal
         _frmHelp.Initialize()
 
     End Sub
-    Private Sub BtnAyuda_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHelp.Click
+    Private Sub BtnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHelp.Click
         FrmHelp_Action()
     End Sub
-    Private Sub BtnAyuda_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnHelp.KeyUp
+    Private Sub BtnHelp_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BtnHelp.KeyUp
         If e.KeyCode = Windows.Forms.Keys.Enter Then
             FrmHelp_Action()
         Else
             'Do Nothing
         End If
     End Sub
-    Private Sub BtnAyuda_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnHelp.GotFocus, _
+    Private Sub BtnHelp_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles BtnHelp.GotFocus, _
                                                                                                                  BtnHelp.LostFocus
         BtnHelp.Invalidate()
     End Sub
@@ -279,7 +279,7 @@ Partial Public Class FrmMenuPrincipal
     ''' KeyPreview is set, so arrows reach the form first. Left and Right follow tab order with
     ''' wrap-around. Up and Down move by columns through Tag.
     ''' </summary>
-    Private Sub FrmIndex_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmMenu_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim aControl As Control
         For Each aControl In Me.Controls
             If aControl.Focused Then

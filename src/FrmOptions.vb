@@ -130,7 +130,7 @@ Public Class FrmOptions
     ''' Any key released in the box marks the options as changed, even one that leaves the text the
     ''' same.
     ''' </summary>
-    Private Sub TxtRestDNS_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtEndPoint.KeyUp
+    Private Sub TxtEndPoint_KeyUp(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtEndPoint.KeyUp
         changedOptions = True
         MIOk.Enabled = True
     End Sub

@@ -39,7 +39,7 @@ Public Class FrmUpdate
         GC.Collect()
     End Sub
 
-    Private Sub BtnInstalar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInstalar.Click
+    Private Sub BtnInstalar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnInstalar.Click
         InstalarActualizacion()
     End Sub
 

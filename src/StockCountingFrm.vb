@@ -43,7 +43,7 @@ Public Class StockCountingFrm
 
     End Sub
 
-    Private Sub FrmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StockCountingFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -54,7 +54,7 @@ Public Class StockCountingFrm
         Me.Hide()
     End Sub
 
-    Private Sub MIAtras_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
+    Private Sub MitBackForm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MitBackForm.Click
         Call BackForm_Action()
     End Sub
 

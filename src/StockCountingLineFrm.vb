@@ -44,7 +44,7 @@ Public Class StockCountingLineFrm
 
 
     End Sub
-    Private Sub FrmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StockCountingLineFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
     Private Sub Clear()
@@ -237,7 +237,7 @@ Public Class StockCountingLineFrm
     End Sub
 
 
-    Private Sub BtnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFindAndSelectItem.Click
+    Private Sub BtnFindAndSelectItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFindAndSelectItem.Click
 
         Dim FrmStockCurrentFrm As StockCurrentFrm = New StockCurrentFrm
         FrmStockCurrentFrm.Initialize()

@@ -38,7 +38,7 @@ Public Class StockCurrentFrm
     Public Sub Authorize()
     End Sub
 
-    Private Sub FrmMenu_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StockCurrentFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -236,7 +236,7 @@ Public Class StockCurrentFrm
 
     End Function
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MITSelect.Click
+    Private Sub MITSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MITSelect.Click
 
         If Not (Me.StockCurrent Is Nothing) Then
             Me.CurrentRow = DataGridGetCurrentRow()
