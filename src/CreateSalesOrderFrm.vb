@@ -214,12 +214,12 @@ Public Class CreateSalesOrderFrm
             Cursor.Current = Cursors.WaitCursor
             ' Only the first match is used. An empty result leaves the current customer unchanged,
             ' with no message.
-            Dim c As List(Of ListItemDto) = Me.RESTClient.GetCustomerListItems("222222222")
+            Dim customers As List(Of ListItemDto) = Me.RESTClient.GetCustomerListItems("222222222")
             ' The cursor is reset here on success, or in the catch when the call throws.
             Cursor.Current = Cursors.Default
 
-            If c.Count > 0 Then
-                With c.Item(0)
+            If customers.Count > 0 Then
+                With customers.Item(0)
                     Me.TxtCustomer.Text = .Value
                     Document.SLO_CUSTOMER_ID = CLng(.Key)
                     Document.TMTN_CUSTOMERS.CST_NAME = .Value

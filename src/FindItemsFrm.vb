@@ -114,12 +114,12 @@ Public Class FindItemsFrm
     End Sub
 
     Public Function GetDataGrid1CurrentRow() As VMTN_ITEMS_VO2
-        Dim y As VMTN_ITEMS_VO2()
-        y = DataGrid1.DataSource
+        Dim rows As VMTN_ITEMS_VO2()
+        rows = DataGrid1.DataSource
 
-        If (y.Length > 0) And DataGrid1.CurrentCell.RowNumber >= 0 Then
+        If (rows.Length > 0) And DataGrid1.CurrentCell.RowNumber >= 0 Then
 
-            Return y(DataGrid1.CurrentCell.RowNumber)
+            Return rows(DataGrid1.CurrentCell.RowNumber)
 
         Else
 

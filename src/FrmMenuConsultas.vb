@@ -95,23 +95,23 @@ Public Class FrmMenuConsultas
                     Me.SelectNextControl(focusedControl, True, True, True, True)
                 End If
                 If e.KeyCode = Keys.Up And (focusedControl.Tag - Me.columns) > 0 Then
-                    For Each row As Control In Me.Controls
-                        If row.GetType().Name = "ImageButton" And row.Tag = (focusedControl.Tag - Me.columns) Then
-                            If row.Enabled = False Then
+                    For Each tile As Control In Me.Controls
+                        If tile.GetType().Name = "ImageButton" And tile.Tag = (focusedControl.Tag - Me.columns) Then
+                            If tile.Enabled = False Then
                                 Exit Sub
                             End If
-                            row.Focus()
+                            tile.Focus()
                             Exit For
                         End If
                     Next
                 End If
                 If e.KeyCode = Keys.Down And (focusedControl.Tag + Me.columns) <= Me.count Then
-                    For Each row As Control In Me.Controls
-                        If row.GetType().Name = "ImageButton" And row.Tag = (focusedControl.Tag + Me.columns) Then
-                            If row.Enabled = False Then
+                    For Each tile As Control In Me.Controls
+                        If tile.GetType().Name = "ImageButton" And tile.Tag = (focusedControl.Tag + Me.columns) Then
+                            If tile.Enabled = False Then
                                 Exit Sub
                             End If
-                            row.Focus()
+                            tile.Focus()
                             Exit For
                         End If
                     Next

@@ -188,13 +188,13 @@ Public Class FrmOptions
             'Si hay una sola impresora seleccionada
             If ListView1.SelectedIndices.Count = 1 Then
 
-                Dim myObj As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
-                Dim myObjData As PmImpresoraBE = DirectCast(myObj.ValueItem, PmImpresoraBE)
+                Dim item As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
+                Dim printer As PmImpresoraBE = DirectCast(item.ValueItem, PmImpresoraBE)
 
                 MIEliminar.Enabled = True
                 MIPropiedades.Enabled = True
                 'Si la impresora no es predeterminada
-                MIPredeterminada.Enabled = (myObjData.predeterminada = "N")
+                MIPredeterminada.Enabled = (printer.predeterminada = "N")
             Else
                 MIEliminar.Enabled = False
                 MIPropiedades.Enabled = False
@@ -210,12 +210,12 @@ Public Class FrmOptions
         Try
             'Si hay una sola impresora seleccionada
             If ListView1.SelectedIndices.Count = 1 Then
-                Dim myObj As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
-                Dim myObjData As PmImpresoraBE = DirectCast(myObj.ValueItem, PmImpresoraBE)
+                Dim item As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
+                Dim printer As PmImpresoraBE = DirectCast(item.ValueItem, PmImpresoraBE)
 
                 'Si la impresora no es predeterminada
-                If myObjData.predeterminada = "N" Then
-                    ServiceLocal.SetDefaultPrinter(myObjData)
+                If printer.predeterminada = "N" Then
+                    ServiceLocal.SetDefaultPrinter(printer)
                     ConsultarImpresoras()
                 End If
 
@@ -231,14 +231,14 @@ Public Class FrmOptions
             'Si hay una sola impresora seleccionada
             If ListView1.SelectedIndices.Count = 1 Then
 
-                Dim myObj As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
-                Dim myObjData As PmImpresoraBE = DirectCast(myObj.ValueItem, PmImpresoraBE)
+                Dim item As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
+                Dim printer As PmImpresoraBE = DirectCast(item.ValueItem, PmImpresoraBE)
 
                 ' The second button (No) is the default, so pressing Enter does not confirm the
                 ' delete.
                 If MessageBox.Show("Esta seguro de eliminar la impresora!", "Alerta",
                                    MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
-                    ServiceLocal.DeletePrinter(myObjData)
+                    ServiceLocal.DeletePrinter(printer)
                     ConsultarImpresoras()
                 End If
             End If
@@ -254,10 +254,10 @@ Public Class FrmOptions
         Try
             'Si hay una sola impresora seleccionada
             If ListView1.SelectedIndices.Count = 1 Then
-                Dim myObj As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
-                Dim myObjData As PmImpresoraBE = DirectCast(myObj.ValueItem, PmImpresoraBE)
+                Dim item As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
+                Dim printer As PmImpresoraBE = DirectCast(item.ValueItem, PmImpresoraBE)
 
-                Dim frmPrinter As New frmImpresora(frmImpresora.ActionForm.Editar, myObjData)
+                Dim frmPrinter As New frmImpresora(frmImpresora.ActionForm.Editar, printer)
 
                 If frmPrinter.ShowDialog() = Windows.Forms.DialogResult.OK Then
                     ConsultarImpresoras()
@@ -276,11 +276,11 @@ Public Class FrmOptions
         Try
             'Si hay una sola impresora seleccionada
             If ListView1.SelectedIndices.Count = 1 Then
-                Dim myObj As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
-                Dim myObjData As PmImpresoraBE = DirectCast(myObj.ValueItem, PmImpresoraBE)
+                Dim item As MyListViewItem = ListView1.Items(ListView1.SelectedIndices(0))
+                Dim printer As PmImpresoraBE = DirectCast(item.ValueItem, PmImpresoraBE)
                 Dim NewPrinting As New Printing
 
-                NewPrinting.TestPage(myObjData)
+                NewPrinting.TestPage(printer)
 
                 MessageBox.Show("Se ha enviado una pagina de prueba a la impresora!")
             End If

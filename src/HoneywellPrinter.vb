@@ -23,9 +23,9 @@ Public Class HoneywellPrinter
     ''' Writes the ticket to a temporary text file and hands it to an external printing tool chosen
     ''' by port type. It always formats at 32 columns.
     ''' </summary>
-    Public Sub print(ByVal inspeccion As TSLS_SALES_ORDERS, ByVal copias As Integer)
+    Public Sub print(ByVal order As TSLS_SALES_ORDERS, ByVal copias As Integer)
         Try
-            Dim buffer As String = Me.GetStringBuffer(inspeccion, 32)
+            Dim buffer As String = Me.GetStringBuffer(order, 32)
             ' Blank lines are fed between copies. A copies value of 1 or less prints a single
             ' copy, because the loop then adds nothing.
             Dim lineas As String = "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & ""
@@ -53,21 +53,21 @@ Public Class HoneywellPrinter
     Private Sub Send(ByVal str As String)
         Directory.CreateDirectory(_Definitions.PathTemp & "\")
         ' The file name is the current tick count, so each call writes a new file.
-        Dim pathtotaip As String = _Definitions.PathTemp & "\" & Now.Ticks.ToString
-        Dim IrDAPath As String
+        Dim ticketPath As String = _Definitions.PathTemp & "\" & Now.Ticks.ToString
+        Dim toolPath As String
         ' Any port type other than IrDA uses the Bluetooth tool.
         If Me.TipoPuerto = Printing.TipoPuerto.IrDA Then
-            IrDAPath = "\Program Files\Power Tools\IrDAPrintCE.exe"
+            toolPath = "\Program Files\Power Tools\IrDAPrintCE.exe"
         Else
-            IrDAPath = "\Program Files\Power Tools\BTPrint.exe"
+            toolPath = "\Program Files\Power Tools\BTPrint.exe"
         End If
-        Using sw As New StreamWriter(pathtotaip)
+        Using sw As New StreamWriter(ticketPath)
             sw.WriteLine(str)
             ' The file is flushed before the tool starts, so the whole ticket is on disk when
             ' the tool reads it.
             sw.Flush()
             ' The tool runs on its own; its process object is released at once.
-            Using tool As Process = Process.Start(IrDAPath, pathtotaip)
+            Using tool As Process = Process.Start(toolPath, ticketPath)
             End Using
         End Using
     End Sub

@@ -22,7 +22,7 @@ Public Class ImageButton
     Private _ImageEnable As Image
     Private _ImageDisable As Image
     Private _BPushed As Boolean
-    Private _M_bmpOffscreen As Bitmap
+    Private _BmpOffscreen As Bitmap
     Private _Caption As String
     Private _ImageAlign As Short
     Private _TextAlign As Short
@@ -75,13 +75,13 @@ Public Class ImageButton
         Try
             ' Java Like Double Buffering Technique
             ' Create Bitmap and surface for painting
-            If _M_bmpOffscreen Is Nothing OrElse _M_bmpOffscreen.Size <> Me.ClientSize Then
+            If _BmpOffscreen Is Nothing OrElse _BmpOffscreen.Size <> Me.ClientSize Then
                 ' Created again whenever the client size has changed, so a resized button is
                 ' painted whole.
-                If _M_bmpOffscreen IsNot Nothing Then _M_bmpOffscreen.Dispose()
-                _M_bmpOffscreen = New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height)
+                If _BmpOffscreen IsNot Nothing Then _BmpOffscreen.Dispose()
+                _BmpOffscreen = New Bitmap(Me.ClientSize.Width, Me.ClientSize.Height)
             End If
-            Using g As Graphics = Graphics.FromImage(_M_bmpOffscreen)
+            Using g As Graphics = Graphics.FromImage(_BmpOffscreen)
                 ' Clear the Off-Screen surface with backcolor
                 g.Clear(Me.BackColor)
 
@@ -262,7 +262,7 @@ Public Class ImageButton
                 End If
 
                 ' Copy Bitmap to Screen
-                e.Graphics.DrawImage(_M_bmpOffscreen, 0, 0)
+                e.Graphics.DrawImage(_BmpOffscreen, 0, 0)
                 ' Called after the copy so Paint handlers draw over the finished button.
                 MyBase.OnPaint(e)
             End Using

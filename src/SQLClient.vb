@@ -4,29 +4,29 @@
 ''' </summary>
 Public Class SQLClient
 
-    Private tmntPrintersDao As New PrintersDao
+    Private printersDao As New PrintersDao
 
     Public Function GetPrinters() As List(Of PmImpresoraBE)
-        Return tmntPrintersDao.GetAll()
+        Return printersDao.GetAll()
     End Function
 
     Public Function GetDefaultPrinter() As PmImpresoraBE
-        Return tmntPrintersDao.GetDefault()
+        Return printersDao.GetDefault()
     End Function
 
     Public Sub AddPrinter(ByVal printer As PmImpresoraBE)
-        tmntPrintersDao.Insert(printer)
+        printersDao.Insert(printer)
     End Sub
 
     Public Sub UpdatePrinter(ByVal printer As PmImpresoraBE)
-        tmntPrintersDao.Update(printer)
+        printersDao.Update(printer)
     End Sub
 
     Public Sub DeletePrinter(ByVal printer As PmImpresoraBE)
-        tmntPrintersDao.Delete(printer)
+        printersDao.Delete(printer)
     End Sub
 
     Public Sub SetDefaultPrinter(ByVal printer As PmImpresoraBE)
-        tmntPrintersDao.SetDefault(printer)
+        printersDao.SetDefault(printer)
     End Sub
 End Class

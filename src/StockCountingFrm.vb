@@ -103,22 +103,22 @@ Public Class StockCountingFrm
 
     Private Sub MitCount_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MitCount.Popup
         Try
-            Dim CurrenrRow As TSTK_STOCK_COUNTING = GetCurrentRow()
+            Dim CurrentRow As TSTK_STOCK_COUNTING = GetCurrentRow()
 
-            If CurrenrRow Is Nothing Then Exit Sub
+            If CurrentRow Is Nothing Then Exit Sub
             ' Both items start disabled so only the counts the user is assigned to can be opened.
             Count = -1
             MitCount1.Enabled = False
             MitCount2.Enabled = False
             ' The same user as both counters may open either count; Count keeps -1 for that case
             ' and when the user is neither counter.
-            If CurrenrRow.STC_COUNTER1_ID = _Definitions.Ctx.UserId And CurrenrRow.STC_COUNTER1_ID = CurrenrRow.STC_COUNTER2_ID Then
+            If CurrentRow.STC_COUNTER1_ID = _Definitions.Ctx.UserId And CurrentRow.STC_COUNTER1_ID = CurrentRow.STC_COUNTER2_ID Then
                 MitCount1.Enabled = True
                 MitCount2.Enabled = True
-            ElseIf CurrenrRow.STC_COUNTER1_ID = _Definitions.Ctx.UserId Then
+            ElseIf CurrentRow.STC_COUNTER1_ID = _Definitions.Ctx.UserId Then
                 Count = 1
                 MitCount1.Enabled = True
-            ElseIf CurrenrRow.STC_COUNTER2_ID = _Definitions.Ctx.UserId Then
+            ElseIf CurrentRow.STC_COUNTER2_ID = _Definitions.Ctx.UserId Then
                 Count = 2
                 MitCount2.Enabled = True
             End If

@@ -239,20 +239,20 @@ Public Class StockCountingLineFrm
 
     Private Sub BtnFindAndSelectItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnFindAndSelectItem.Click
 
-        Dim FrmStockCurrentFrm As StockCurrentFrm = New StockCurrentFrm
-        FrmStockCurrentFrm.Initialize()
+        Dim stockCurrent As StockCurrentFrm = New StockCurrentFrm
+        stockCurrent.Initialize()
 
-        FrmStockCurrentFrm.MITSelect.Enabled = True
+        stockCurrent.MITSelect.Enabled = True
         ' A picked item fills the criteria and runs the same lookup as pressing Enter.
-        If (FrmStockCurrentFrm.ShowDialog() = DialogResult.OK) Then
-            Dim RowSelected As VMTN_ITEMS_VO2 = FrmStockCurrentFrm.CurrentRow
+        If (stockCurrent.ShowDialog() = DialogResult.OK) Then
+            Dim RowSelected As VMTN_ITEMS_VO2 = stockCurrent.CurrentRow
 
             TxtCriteria.Text = RowSelected.ITM_CODE
             TxtCriteria.Focus()
             Find()
 
         End If
-        FrmStockCurrentFrm.Dispose()
+        stockCurrent.Dispose()
     End Sub
 
     Private Sub TxtStorageBin_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtStorageBin.KeyUp

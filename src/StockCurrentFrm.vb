@@ -179,15 +179,15 @@ Public Class StockCurrentFrm
             TxtStock.Text = o.ITM_STOCK.ToString("N2")
             TxtCategory.Text = o.ITC_NAME
 
-            Dim TAXTTL As Decimal = o.ITM_PRICESELL
+            Dim PriceWithTax As Decimal = o.ITM_PRICESELL
 
             If o.ITM_TAXCAT_RATE > 0 Then
                 ' The tax rate is applied as a fraction. For example, price 10.00 with rate 0.21
                 ' gives 12.10. A zero or negative rate leaves the base price unchanged.
-                TAXTTL = TAXTTL + (TAXTTL * o.ITM_TAXCAT_RATE)
+                PriceWithTax = PriceWithTax + (PriceWithTax * o.ITM_TAXCAT_RATE)
             End If
 
-            TxtPrice.Text = TAXTTL.ToString("C")
+            TxtPrice.Text = PriceWithTax.ToString("C")
             TxtUdm.Text = o.ITM_UOM_NAME
 
         Catch ex As Exception

@@ -16,7 +16,7 @@ Public Class Util
         Try
 
             Return System.IO.Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase)
-        Catch generatedExceptionName As Exception
+        Catch ex As Exception
             Return Nothing
         End Try
     End Function
@@ -131,15 +131,15 @@ Public Class Util
     ''' prefix.
     ''' </summary>
     Public Shared Function GetSHA1(ByVal str As String) As String
-        Dim SHA1 As SHA1 = System.Security.Cryptography.SHA1.Create()
+        Dim sha As SHA1 = System.Security.Cryptography.SHA1.Create()
         Dim encoding As ASCIIEncoding = New ASCIIEncoding()
-        Dim stream As Byte() = Nothing
+        Dim hash As Byte() = Nothing
         Dim sb As StringBuilder = New StringBuilder()
-        stream = SHA1.ComputeHash(encoding.GetBytes(str))
+        hash = sha.ComputeHash(encoding.GetBytes(str))
         Dim i As Integer
 
-        For i = 0 To stream.Length - 1
-            sb.AppendFormat("{0:x2}", stream(i))
+        For i = 0 To hash.Length - 1
+            sb.AppendFormat("{0:x2}", hash(i))
         Next
         Return "sha1:" + sb.ToString().ToUpper()
     End Function

@@ -18,12 +18,12 @@ Module _Update
         End Sub
 
         Sub New(ByVal o As String)
-            Dim aux As String() = o.Split(";"c)
+            Dim fields As String() = o.Split(";"c)
             ' Only the file name is taken, so the package cannot be written outside its folder.
-            _nombre = IO.Path.GetFileName(aux(0))
-            _atributos = aux(1)
-            _path = aux(2)
-            _size = CInt(aux(3))
+            _nombre = IO.Path.GetFileName(fields(0))
+            _atributos = fields(1)
+            _path = fields(2)
+            _size = CInt(fields(3))
             _estado = TipoUpdate.Pendiente
             If _atributos <= _Definitions.cabVersion Then
                 _estado = TipoUpdate.Instalado
@@ -93,18 +93,18 @@ Module _Update
         Pendiente = 1
     End Enum
 
-    Dim ftp As String = "http://updates.example/ewms/hh7900/updates/"
+    Dim updateUrl As String = "http://updates.example/ewms/hh7900/updates/"
     Dim fileInfo As String = "FileInfo.txt"
     Public updateDevice As Boolean = False
 
     Public Function GetInfoUpdate() As InfoUpdate
         Try
-            Dim r As System.Net.WebRequest
-            Dim L_Info As InfoUpdate = Nothing
-            Dim output As String
-            r = System.Net.WebRequest.Create(ftp & fileInfo)
-            Using restream As System.Net.WebResponse = r.GetResponse()
-                Using reader As IO.Stream = restream.GetResponseStream()
+            Dim request As System.Net.WebRequest
+            Dim info As InfoUpdate = Nothing
+            Dim line As String
+            request = System.Net.WebRequest.Create(updateUrl & fileInfo)
+            Using response As System.Net.WebResponse = request.GetResponse()
+                Using reader As IO.Stream = response.GetResponseStream()
                     Dim buffer As Byte() = New Byte(1024) {}
                     Dim count As Integer = reader.Read(buffer, 0, buffer.Length)
 
@@ -122,15 +122,15 @@ Module _Update
                     Using objReader As System.IO.StreamReader = IO.File.OpenText(_Definitions.PathTemp & "\" & fileInfo)
 
                         While objReader.EndOfStream = False
-                            output = objReader.ReadLine()
-                            Dim vec As String() = output.Split(";"c)
-                            If vec.Length > 3 Then
-                                L_Info = New _Update.InfoUpdate(output)
+                            line = objReader.ReadLine()
+                            Dim fields As String() = line.Split(";"c)
+                            If fields.Length > 3 Then
+                                info = New _Update.InfoUpdate(line)
                                 Exit While
                             End If
                         End While
                     End Using
-                    Return L_Info
+                    Return info
                 End Using
             End Using
         Catch ex As Exception
@@ -142,10 +142,10 @@ Module _Update
         Try
             ProgressBarParcial.Value = 0
             ProgressBarParcial.Maximum = CInt(o.size / 1000)
-            Dim r As System.Net.WebRequest
-            r = System.Net.WebRequest.Create(ftp & o.nombre)
-            Using restream As System.Net.WebResponse = r.GetResponse()
-                Using reader As IO.Stream = restream.GetResponseStream()
+            Dim request As System.Net.WebRequest
+            request = System.Net.WebRequest.Create(updateUrl & o.nombre)
+            Using response As System.Net.WebResponse = request.GetResponse()
+                Using reader As IO.Stream = response.GetResponseStream()
                     Dim buffer As Byte() = New Byte(1024) {}
                     Dim count As Integer = reader.Read(buffer, 0, buffer.Length)
 
@@ -154,14 +154,13 @@ Module _Update
                     End If
 
                     Using fileStream As IO.FileStream = New IO.FileStream(o.path & o.nombre, IO.FileMode.CreateNew, IO.FileAccess.ReadWrite, IO.FileShare.ReadWrite)
-                        ' Kilobytes written so far.
-                        Dim tmp As Double
+                        Dim kilobytesWritten As Double
                         While (count > 0)
                             fileStream.Write(buffer, 0, count)
-                            tmp = tmp + count / 1000
+                            kilobytesWritten = kilobytesWritten + count / 1000
                             count = reader.Read(buffer, 0, buffer.Length)
-                            If tmp <= ProgressBarParcial.Maximum Then
-                                ProgressBarParcial.Value = CInt(tmp)
+                            If kilobytesWritten <= ProgressBarParcial.Maximum Then
+                                ProgressBarParcial.Value = CInt(kilobytesWritten)
                             End If
                             label.Text = String.Format("{0}{1}Descargando {2} KB de {3} KB", o.nombre, vbCrLf, ProgressBarParcial.Value, ProgressBarParcial.Maximum)
                             label.Refresh()
