@@ -47,7 +47,7 @@ Public Class CFPrinterASCII
             StringBuffer.Add("Date: " & Now)
             StringBuffer.Add(Printing.GetLine("-"c, width))
 
-            Return (StringBuffer)
+            Return StringBuffer
         Catch ex As Exception
             Throw New Exception(ex.Message)
         End Try
@@ -108,7 +108,7 @@ Public Class CFPrinterASCII
             StringBuffer.Add(Printing.FormatString(Printing.GetLine("_"c, width - 4), width, Printing.Align.Center, True))
             StringBuffer.Add(Printing.FormatString("Software de punto de venta", width, Printing.Align.Center, True))
             StringBuffer.Add(vbCrLf)
-            Return (StringBuffer)
+            Return StringBuffer
         Catch ex As Exception
             Throw New Exception(ex.Message)
         End Try

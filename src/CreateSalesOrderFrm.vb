@@ -67,8 +67,7 @@ Public Class CreateSalesOrderFrm
 
     Private Function DataGridGetCurrentRow() As TDCT_DOCUMENT_LINES
         Dim Items As TDCT_DOCUMENT_LINES() = Me.DataGridItems.DataSource
-        Dim SelectedProduct As TDCT_DOCUMENT_LINES = Items(Me.DataGridItems.CurrentCell.RowNumber)
-        Return SelectedProduct
+        Return Items(Me.DataGridItems.CurrentCell.RowNumber)
     End Function
 
     ''' <summary>

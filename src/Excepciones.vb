@@ -41,7 +41,7 @@ Module Excepciones
     ''' Known texts get one alert. Unknown texts ask whether to queue an HTML report. Texts
     ''' containing "An error message cannot be displayed" are dropped without any dialog.
     ''' </summary>
-    Public Sub [Show](ByVal message As String, ByVal buttons As Integer, ByVal icon As System.Windows.Forms.MessageBoxIcon)
+    Public Sub Show(ByVal message As String, ByVal buttons As Integer, ByVal icon As System.Windows.Forms.MessageBoxIcon)
         If message.IndexOf("An error message cannot be displayed") >= 0 Then
             Return
         End If

@@ -183,8 +183,7 @@ Public Class FindItemsFrm
                         ' stock of 10, 4 already added and 7 requested, 11 exceeds 10, so the
                         ' request is rejected.
                         If Entity.ITM_STOCK < (numberInt + GetProductCountAdded(Entity.ITM_ID)) Then
-                            Dim Msg As String = String.Format("El stock disponible ({0}) es menor a las unidades solicitadas ({1})", Entity.ITM_STOCK, (CDec(numberInt) + GetProductCountAdded(Entity.ITM_ID)))
-                            Throw New Exception(Msg)
+                            Throw New Exception(String.Format("El stock disponible ({0}) es menor a las unidades solicitadas ({1})", Entity.ITM_STOCK, numberInt + GetProductCountAdded(Entity.ITM_ID)))
                         Else
 
                             ' From here on ITM_STOCK holds the ordered quantity, not the stock.

@@ -28,7 +28,7 @@ Public Class HoneywellPrinter
             Dim buffer As String = Me.GetStringBuffer(order, 32)
             ' Blank lines are fed between copies. A copies value of 1 or less prints a single
             ' copy, because the loop then adds nothing.
-            Dim lineas As String = "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & "" & vbCrLf & ""
+            Dim lineas As String = vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf & vbCrLf
             Dim str As String = buffer
             Dim i As Integer
             For i = 1 To copias - 1
@@ -83,7 +83,7 @@ Public Class HoneywellPrinter
             StringBuffer = StringBuffer & "Date: " & Now & vbCrLf
             StringBuffer = StringBuffer & Printing.GetLine("-"c, width) & vbCrLf
 
-            Return (StringBuffer)
+            Return StringBuffer
 
         Catch ex As Exception
             Throw New Exception(ex.Message)

@@ -179,9 +179,7 @@ Public Class ImageButton
                         g.DrawImage(ImageSelect, ImageRectangle, 0, 0,
                                 ImageSelect.Width, ImageSelect.Height, GraphicsUnit.Pixel, imageatr)
                     Finally
-                        If (imageatr IsNot Nothing) Then
-                            CType(imageatr, IDisposable).Dispose()
-                        End If
+                        imageatr.Dispose()
                     End Try
                 End If
                 ' END - Inserta imagen en el boton

@@ -180,8 +180,7 @@ Public Class StockCountingLineFrm
             Dim nfi As System.Globalization.NumberFormatInfo = _
                   New System.Globalization.CultureInfo("en-US", False). _
                   NumberFormat
-            Dim cantidad As Decimal = Decimal.Parse(txt, nfi)
-            Return cantidad
+            Return Decimal.Parse(txt, nfi)
         Catch ex As Exception
             Return 0
         End Try
@@ -230,7 +229,7 @@ Public Class StockCountingLineFrm
             End If
         Catch ex As Exception
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-            System.Windows.Forms.MessageBox.Show((ex.Message))
+            System.Windows.Forms.MessageBox.Show(ex.Message)
 
         End Try
 

@@ -15,7 +15,7 @@ Public Class Util
 
         Try
 
-            Return System.IO.Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase)
+            Return System.IO.Path.GetDirectoryName(Assembly.GetExecutingAssembly().GetName().CodeBase)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -62,7 +62,7 @@ Public Class Util
     Public Function SelectNextControlFocusable(ByRef frm As Form, ByRef controls As Control.ControlCollection, ByRef openControl As Boolean, ByRef e As System.Windows.Forms.KeyEventArgs) As Boolean
         For Each ctrl As Control In controls
             If ctrl.Focused Then
-                If ctrl.[GetType]().Name = "ComboBox" Or ctrl.[GetType]().Name = "DateTimePicker" Then
+                If ctrl.GetType().Name = "ComboBox" Or ctrl.GetType().Name = "DateTimePicker" Then
                     If e.KeyCode = System.Windows.Forms.Keys.Enter Then
                         If openControl Then
                             openControl = False
@@ -71,12 +71,12 @@ Public Class Util
                         End If
                     End If
                 End If
-                If e.KeyCode = System.Windows.Forms.Keys.Up And openControl = False And Not ctrl.[GetType]().Name = "DataGrid" Then
-                    frm.SelectNextControl([ctrl], False, False, True, True)
+                If e.KeyCode = System.Windows.Forms.Keys.Up And openControl = False And Not ctrl.GetType().Name = "DataGrid" Then
+                    frm.SelectNextControl(ctrl, False, False, True, True)
                     e.Handled = True
                 End If
-                If e.KeyCode = System.Windows.Forms.Keys.Down And openControl = False And Not ctrl.[GetType]().Name = "DataGrid" Then
-                    frm.SelectNextControl([ctrl], True, False, True, True)
+                If e.KeyCode = System.Windows.Forms.Keys.Down And openControl = False And Not ctrl.GetType().Name = "DataGrid" Then
+                    frm.SelectNextControl(ctrl, True, False, True, True)
                     e.Handled = True
                 End If
                 Return True
