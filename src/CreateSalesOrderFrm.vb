@@ -1,6 +1,4 @@
 Imports Newtonsoft.Json
-Imports BradeDex.Common
-Imports BradeDex.Entities
 
 Public Class CreateSalesOrderFrm
     Private Const CategoryId As Long = 5

@@ -1,6 +1,3 @@
-Imports BradeDex.REST.Entities
-Imports BradeDex.REST
-
 Public Class StockCountingFrm
 
     Dim ServiceApp As New RESTClient
