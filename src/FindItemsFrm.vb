@@ -7,7 +7,6 @@ Imports System.Collections.Generic
 
 #End Region
 
-#Region "InputBox"
 Public Class FindItemsFrm
 
 #Region "Attributes"
@@ -289,4 +288,3 @@ Public Class FindItemsFrm
 #End Region
 
 End Class
-#End Region
